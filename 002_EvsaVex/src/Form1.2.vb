@@ -1,0 +1,66 @@
+Imports Gecko
+Imports Gecko.Events
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+
+    ''' <summary>
+    ''' Opens a page that asks for a new window in a new tab of this form instead. The new tab's
+    ''' browser gets this same handler, so its own pop-ups open as tabs too.
+    ''' </summary>
+    Public Sub NWx(ByVal sender As System.Object, ByVal e As EvsaVex.eWebbrowser.WebBrowserNewWindowExtendedEventArgs)
+        ' Cancelling stops the browser from making a separate window for the request.
+        e.Cancel = True
+        Timer2.Enabled = False
+        Dim xxx As eWebbrowser
+        Dim rss As String
+        rss = e.Url
+        xxx = New eWebbrowser
+        ' TabPages.Add appends, so the new page sits at TabCount - 1, and the lines below rely on
+        ' that index.
+        TabControl1.TabPages.Add("                                                                                                                                                                                                                              ")
+        xxx.Name = "Web Browser"
+        xxx.Dock = DockStyle.Fill
+        xxx.NoDefaultContextMenu = True
+        xxx.ContextMenuStrip = ContextMenuStrip1
+        ' The browser is the first control on the new page, which is why Controls(0) finds it
+        ' before navigation.
+        TabControl1.TabPages(TabControl1.TabCount - 1).Controls.Add(xxx)
+
+        AddHandler xxx.ProgressChanged, AddressOf Loading
+        AddHandler xxx.DocumentCompleted, AddressOf f
+        ' Wiring NWx again here handles pop-ups from this tab in the same way, however many levels
+        ' deep.
+        AddHandler xxx.NewWindowExtended, AddressOf NWx
+        AddHandler xxx.Navigated, AddressOf WebBrowser1_Navigated
+        AddHandler xxx.CreateWindow2, AddressOf cw2
+        AddHandler xxx.DomContextMenu, AddressOf eshe
+        AddHandler xxx.Navigating, AddressOf nving
+        AddHandler xxx.DomKeyDown, AddressOf ZeyDown
+        AddHandler xxx.Enter, AddressOf MenuStrip1_Leave
+        AddHandler xxx.DomClick, AddressOf mmm
+        AddHandler xxx.DOMContentLoaded, AddressOf hist
+
+        int += 1
+        AddCB()
+
+        ' Navigation starts only after every handler is attached, so the first load's progress and
+        ' completion events reach them. The cast needs eWebbrowser to be a GeckoWebBrowser.
+        CType(TabControl1.TabPages(TabControl1.TabCount - 1).Controls(0), Gecko.GeckoWebBrowser).Navigate(rss)
+
+    End Sub
+
+
+    ''' <summary>
+    ''' Mirrors the active page's load progress in the status bar.
+    ''' </summary>
+    Public Sub Loading(ByVal sender As System.Object, ByVal e As Gecko.GeckoProgressEventArgs)
+
+        ' Value must stay within Minimum and Maximum, so Maximum is set first. For example, 40 of
+        ' 200 fills one fifth of the bar.
+        ToolStripProgressBar2.Maximum = CInt(e.MaximumProgress)
+        ToolStripProgressBar2.Value = CInt(e.CurrentProgress)
+
+    End Sub
+
+End Class
