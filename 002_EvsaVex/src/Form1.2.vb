@@ -28,7 +28,7 @@ Partial Public Class Form1
         TabControl1.TabPages(TabControl1.TabCount - 1).Controls.Add(xxx)
 
         AddHandler xxx.ProgressChanged, AddressOf Loading
-        AddHandler xxx.DocumentCompleted, AddressOf f
+        AddHandler xxx.DocumentCompleted, AddressOf Done
         ' Wiring NWx again here handles pop-ups from this tab in the same way, however many levels
         ' deep.
         AddHandler xxx.NewWindowExtended, AddressOf NWx

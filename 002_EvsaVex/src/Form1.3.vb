@@ -157,7 +157,7 @@ Partial Public Class Form1
         newTab.ContextMenuStrip = ContextMenuStrip1
         TabControl1.TabPages(TabControl1.TabCount - 1).Controls.Add(newTab)
         AddHandler newTab.ProgressChanged, AddressOf Loading
-        AddHandler newTab.DocumentCompleted, AddressOf g
+        AddHandler newTab.DocumentCompleted, AddressOf Done
         AddHandler newTab.NewWindowExtended, AddressOf NWx
         AddHandler newTab.Navigated, AddressOf WebBrowser1_Navigated
         AddHandler newTab.CreateWindow2, AddressOf cw2
@@ -337,7 +337,7 @@ Partial Public Class Form1
             newTab.ContextMenuStrip = ContextMenuStrip1
             TabControl1.TabPages(TabControl1.TabCount - 1).Controls.Add(newTab)
             AddHandler newTab.ProgressChanged, AddressOf Loading
-            AddHandler newTab.DocumentCompleted, AddressOf h
+            AddHandler newTab.DocumentCompleted, AddressOf Done
             AddHandler newTab.NewWindowExtended, AddressOf NWx
             AddHandler newTab.Navigated, AddressOf WebBrowser1_Navigated
             AddHandler newTab.CreateWindow2, AddressOf cw2
@@ -447,6 +447,14 @@ Partial Public Class Form1
                 DirectCast(TabControl1.TabPages(TabControl1.TabCount - 1).Controls.Item(0), GeckoWebBrowser).Navigate(DirectCast(sender, GeckoWebBrowser).Document.Uri.Substring(0, DirectCast(sender, GeckoWebBrowser).Document.Uri.LastIndexOf("/")) + "/" + DirectCast(DirectCast(sender, GeckoWebBrowser).Document, GeckoDomDocument).ActiveElement.GetAttribute("href"))
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Opens the page's context menu at the pointer, once a click: the browser's own
+    ''' ContextMenuStrip may already have opened it.
+    ''' </summary>
+    Public Sub eshe(sender As Object, e As DomMouseEventArgs)
+        If Not ContextMenuStrip1.Visible Then ContextMenuStrip1.Show(MousePosition)
     End Sub
 
     Public Sub BrowsD(sender As Object, e As DomMouseEventArgs)

@@ -342,7 +342,7 @@ Partial Public Class Form1
         AddHandler WebBrowser1.ProgressChanged, AddressOf Loading
         ' Unlike the first tab, this tab hooks DocumentCompleted instead of Load and has no
         ' DomMouseDown handler.
-        AddHandler WebBrowser1.DocumentCompleted, AddressOf d3Completed
+        AddHandler WebBrowser1.DocumentCompleted, AddressOf Done
 
         AddHandler WebBrowser1.NewWindowExtended, AddressOf NWx
         AddHandler WebBrowser1.Navigated, AddressOf WebBrowser1_Navigated
@@ -467,9 +467,8 @@ Partial Public Class Form1
         TabControl1.TabPages(TabControl1.TabCount - 1).Controls.Add(WebBrowser1)
 
         AddHandler WebBrowser1.ProgressChanged, AddressOf Loading
-        ' This path uses d4Completed where the toolbar path uses d3Completed. The other handlers
-        ' are the same.
-        AddHandler WebBrowser1.DocumentCompleted, AddressOf d4Completed
+        ' The handlers are the same as the toolbar path's.
+        AddHandler WebBrowser1.DocumentCompleted, AddressOf Done
 
         AddHandler WebBrowser1.NewWindowExtended, AddressOf NWx
         AddHandler WebBrowser1.Navigated, AddressOf WebBrowser1_Navigated

@@ -180,4 +180,10 @@ Public Class History
             MsgBox("You are selecting more than one item, you can only have one homepage.", , "Browselorer History")
         End If
     End Sub
+
+    Private Sub OpenSelectedHistoryItemToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenSelectedHistoryItemToolStripMenuItem.Click
+        If ListView1.SelectedItems.Count() > 0 Then
+            CType(Form1.TabControl1.SelectedTab.Controls(0), Gecko.GeckoWebBrowser).Navigate(ListView1.SelectedItems.Item(0).SubItems(1).Text)
+        End If
+    End Sub
 End Class

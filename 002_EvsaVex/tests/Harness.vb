@@ -1,0 +1,158 @@
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+''' <summary>
+''' Runs the program the way a user does: on one UI thread for the whole test run, where the
+''' program's default instances live, started through its Startup form. Modal dialogs are
+''' answered by clicking their buttons.
+''' </summary>
+Friend Module Ui
+    Private ReadOnly invoker As Control = StartThread()
+    Private ReadOnly answers As New Queue(Of Action(Of Form))
+    Private answerTimer As System.Windows.Forms.Timer
+    ''' <summary>The captions and messages of the dialogs answered so far.</summary>
+    Public ReadOnly Answered As New List(Of String)
+
+    Private Function StartThread() As Control
+        Dim ready As New ManualResetEventSlim()
+        Dim made As Control = Nothing
+        Dim ui As New Thread(Sub()
+                                 AddHandler Application.ThreadException, Sub(s, e) Console.Error.WriteLine(e.Exception)
+                                 made = New Control()
+                                 Dim handle As IntPtr = made.Handle
+                                 ready.Set()
+                                 Application.Run()
+                             End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        ready.Wait()
+        Return made
+    End Function
+
+    ''' <summary>Runs a test's body on the UI thread; what it throws fails the test.</summary>
+    Sub Run(ByVal body As Action)
+        Dim failure As ExceptionDispatchInfo = Nothing
+        invoker.Invoke(New MethodInvoker(Sub()
+                                             Try
+                                                 answers.Clear()
+                                                 Answered.Clear()
+                                                 body()
+                                             Catch ex As Exception
+                                                 failure = ExceptionDispatchInfo.Capture(ex)
+                                             End Try
+                                         End Sub))
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    ''' <summary>Lets the message loop run for a while, so timers tick.</summary>
+    Sub Pump(Optional ByVal ms As Integer = 100)
+        Dim until As Date = Date.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop While Date.Now < until
+    End Sub
+
+    Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal ms As Integer = 5000) As Boolean
+        Dim until As Date = Date.Now.AddMilliseconds(ms)
+        Do Until condition()
+            If Date.Now > until Then Return False
+            Pump(20)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>Queues the answer to the next modal dialog: the button with this text is clicked,
+    ''' after typing into the dialog's text box when a text is given.</summary>
+    Sub Answer(ByVal button As String, Optional ByVal typed As String = Nothing)
+        answers.Enqueue(Sub(dialog)
+                            If typed IsNot Nothing Then
+                                Dim box As Control = All(dialog).FirstOrDefault(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown))
+                                box.Text = typed
+                            End If
+                            All(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
+                        End Sub)
+        If answerTimer Is Nothing Then
+            answerTimer = New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler answerTimer.Tick, AddressOf AnswerTick
+        End If
+        answerTimer.Start()
+    End Sub
+
+    Function All(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(All(c)))
+    End Function
+
+    Private Sub AnswerTick(ByVal sender As Object, ByVal e As EventArgs)
+        Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+        If dialog Is Nothing OrElse answers.Count = 0 Then Return
+        Dim message = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Answered.Add(dialog.Text & If(message Is Nothing, "", ": " & CStr(message.GetValue(dialog))))
+        answers.Dequeue()(dialog)
+        If answers.Count = 0 Then answerTimer.Stop()
+    End Sub
+End Module
+
+''' <summary>Starts and drives the program.</summary>
+Friend Module Program
+    Private started As Boolean
+
+    Function Forms() As EvsaVex.My.MyProject.MyForms
+        Return EvsaVex.My.MyProject.Forms
+    End Function
+
+    Function Saved() As EvsaVex.My.MySettings
+        Return EvsaVex.My.MySettings.Default
+    End Function
+
+    Function Main() As EvsaVex.Form1
+        Return Forms.Form1
+    End Function
+
+    Function Browser() As Gecko.GeckoWebBrowser
+        Return CType(Main.TabControl1.SelectedTab.Controls(0), Gecko.GeckoWebBrowser)
+    End Function
+
+    Function AddressBox() As EvsaVex.TxtBox
+        Return CType(Main.ToolStrip1.Items(6), EvsaVex.TxtBox)
+    End Function
+
+    ''' <summary>A page on disk: its title and body.</summary>
+    Function Page(ByVal title As String, Optional ByVal body As String = "") As String
+        Dim file As String = Path.Combine(Path.GetTempPath(), "evsavex-" & Guid.NewGuid().ToString("N") & ".html")
+        IO.File.WriteAllText(file, "<html><head><title>" & title & "</title></head><body>" & body & "</body></html>")
+        Return file
+    End Function
+
+    ''' <summary>Settings back to their defaults, with a home page on disk.</summary>
+    Sub ResetSettings()
+        Saved.Reset()
+        Saved.HomePage = Page("Home")
+    End Sub
+
+    ''' <summary>Closes every window, then starts the program through Startup. Settings are kept.</summary>
+    Function Restart() As EvsaVex.Form1
+        For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            open.Dispose()
+        Next
+        Forms.Startup.Show()
+        WaitFor(Function() Forms.Form1.Visible)
+        started = True
+        Return Main()
+    End Function
+
+    ''' <summary>The running program with default settings and one tab on the home page.</summary>
+    Function Fresh() As EvsaVex.Form1
+        ResetSettings()
+        If Not started OrElse Main().IsDisposed OrElse Not Main().Visible Then Return Restart()
+        For Each open As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot Main()).ToList()
+            open.Dispose()
+        Next
+        Do While Main().TabControl1.TabCount > 1
+            Main().CloseToolStripMenuItem1.PerformClick()
+        Loop
+        Browser().Navigate(Saved.HomePage)
+        Return Main()
+    End Function
+End Module
