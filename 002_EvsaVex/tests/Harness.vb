@@ -1,6 +1,9 @@
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
 
+' The program's windows live on one UI thread, so tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs the program the way a user does: on one UI thread for the whole test run, where the
 ''' program's default instances live, started through its Startup form. Modal dialogs are
@@ -9,9 +12,9 @@ Imports System.Threading
 Friend Module Ui
     Private ReadOnly invoker As Control = StartThread()
     Private ReadOnly answers As New Queue(Of Action(Of Form))
-    Private answerTimer As System.Windows.Forms.Timer
     ''' <summary>The captions and messages of the dialogs answered so far.</summary>
     Public ReadOnly Answered As New List(Of String)
+    Private unansweredSince As Date = Date.MaxValue
 
     Private Function StartThread() As Control
         Dim ready As New ManualResetEventSlim()
@@ -20,6 +23,8 @@ Friend Module Ui
                                  AddHandler Application.ThreadException, Sub(s, e) Console.Error.WriteLine(e.Exception)
                                  made = New Control()
                                  Dim handle As IntPtr = made.Handle
+                                 Dim dialogs As New System.Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
+                                 AddHandler dialogs.Tick, AddressOf AnswerTick
                                  ready.Set()
                                  Application.Run()
                              End Sub)
@@ -63,8 +68,9 @@ Friend Module Ui
         Return True
     End Function
 
-    ''' <summary>Queues the answer to the next modal dialog: the button with this text is clicked,
-    ''' after typing into the dialog's text box when a text is given.</summary>
+    ''' <summary>Queues the answer to the next modal dialog that has this button: the button is
+    ''' clicked, after typing into the dialog's text box when a text is given. A dialog that no
+    ''' answer fits is closed after ten seconds, so a test fails instead of hanging.</summary>
     Sub Answer(ByVal button As String, Optional ByVal typed As String = Nothing)
         answers.Enqueue(Sub(dialog)
                             If typed IsNot Nothing Then
@@ -73,11 +79,6 @@ Friend Module Ui
                             End If
                             All(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
                         End Sub)
-        If answerTimer Is Nothing Then
-            answerTimer = New System.Windows.Forms.Timer With {.Interval = 50}
-            AddHandler answerTimer.Tick, AddressOf AnswerTick
-        End If
-        answerTimer.Start()
     End Sub
 
     Function All(ByVal parent As Control) As IEnumerable(Of Control)
@@ -86,11 +87,21 @@ Friend Module Ui
 
     Private Sub AnswerTick(ByVal sender As Object, ByVal e As EventArgs)
         Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-        If dialog Is Nothing OrElse answers.Count = 0 Then Return
+        If dialog Is Nothing Then
+            unansweredSince = Date.MaxValue
+            Return
+        End If
         Dim message = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Answered.Add(dialog.Text & If(message Is Nothing, "", ": " & CStr(message.GetValue(dialog))))
-        answers.Dequeue()(dialog)
-        If answers.Count = 0 Then answerTimer.Stop()
+        Dim text As String = dialog.Text & If(message Is Nothing, "", ": " & CStr(message.GetValue(dialog)))
+        If answers.Count > 0 Then
+            Answered.Add(text)
+            answers.Dequeue()(dialog)
+        ElseIf unansweredSince = Date.MaxValue Then
+            unansweredSince = Date.Now
+        ElseIf Date.Now > unansweredSince.AddSeconds(10) Then
+            Answered.Add("unanswered " & text)
+            dialog.Close()
+        End If
     End Sub
 End Module
 
@@ -136,6 +147,8 @@ Friend Module Program
         For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
             open.Dispose()
         Next
+        ' A new start is a new process for the engine too: the handlers of the earlier start go.
+        GetType(Gecko.LauncherDialog).GetField("Download", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
         Forms.Startup.Show()
         WaitFor(Function() Forms.Form1.Visible)
         started = True
@@ -150,6 +163,7 @@ Friend Module Program
             open.Dispose()
         Next
         Do While Main().TabControl1.TabCount > 1
+            Main().TabControl1.SelectedIndex = Main().TabControl1.TabCount - 1
             Main().CloseToolStripMenuItem1.PerformClick()
         Loop
         Browser().Navigate(Saved.HomePage)

@@ -1,4 +1,3 @@
-<Collection("UI")>
 Public Class StartTests
     <Fact>
     Public Sub StartOpensOneTabOnTheHomePage()

@@ -151,14 +151,12 @@ namespace Gecko
 	public interface nsIPrintSettings
 	{
 		void SetPrinterNameAttribute(string aPrinterName);
-		string GetPrinterNameAttribute();
 	}
 
 	class PrintSettings : nsIPrintSettings
 	{
 		string printerName = "";
 		public void SetPrinterNameAttribute(string aPrinterName) { printerName = aPrinterName; }
-		public string GetPrinterNameAttribute() { return printerName; }
 	}
 
 	public interface nsIPrintingPromptService
