@@ -136,9 +136,23 @@ Friend Module Program
         Return file
     End Function
 
+    ' The settings file of an earlier run may be empty, when that run ended while Timer1 saved:
+    ' then it goes. Reset only acts on settings that were loaded.
+    Private ReadOnly settingsLoaded As Boolean = LoadSettings()
+
+    Private Function LoadSettings() As Boolean
+        Try
+            Return Saved.Password IsNot Nothing
+        Catch ex As Configuration.ConfigurationErrorsException
+            IO.File.Delete(ex.Filename)
+            Saved.Reload()
+            Return Saved.Password IsNot Nothing
+        End Try
+    End Function
+
     ''' <summary>Settings back to their defaults, with a home page on disk.</summary>
     Sub ResetSettings()
-        Saved.Reset()
+        If settingsLoaded Then Saved.Reset()
         Saved.HomePage = Page("Home")
     End Sub
 

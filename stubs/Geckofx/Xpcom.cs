@@ -20,14 +20,8 @@ namespace Gecko
 		};
 		static readonly Dictionary<string, object> services = new Dictionary<string, object>();
 
-		public static string ProfileDirectory { get; private set; }
-		public static bool IsInitialized { get; private set; }
-
-		public static void Initialize(string binDirectory)
-		{
-			ProfileDirectory = binDirectory;
-			IsInitialized = true;
-		}
+		/// <summary>The real engine loads its files from binDirectory; the stand-in has none to load.</summary>
+		public static void Initialize(string binDirectory) { }
 
 		internal static void RegisterFactory(string contractID, Func<object> create)
 		{
