@@ -1,5 +1,4 @@
 Imports System.Net
-Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>Pages served on 127.0.0.1 for the tests that need http.</summary>
@@ -48,11 +47,6 @@ End Module
 
 ''' <summary>The browsing jobs, through Form1's own handlers on the Gecko stand-in.</summary>
 Public Class BrowsingTests
-
-    ''' <summary>Calls a control's protected event method, as the user's click or key does.</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
-    End Sub
 
     Private Shared Sub Click(ByVal browser As Gecko.GeckoWebBrowser, ByVal element As Gecko.GeckoHtmlElement, ByVal button As MouseButtons)
         browser.PointAt(element)

@@ -19,19 +19,25 @@ Friend Module Ui
     Private Function StartThread() As Control
         Dim ready As New ManualResetEventSlim()
         Dim made As Control = Nothing
+        Dim failure As Exception = Nothing
         Dim ui As New Thread(Sub()
-                                 AddHandler Application.ThreadException, Sub(s, e) Console.Error.WriteLine(e.Exception)
-                                 made = New Control()
-                                 Dim handle As IntPtr = made.Handle
-                                 Dim dialogs As New System.Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
-                                 AddHandler dialogs.Tick, AddressOf AnswerTick
+                                 Try
+                                     AddHandler Application.ThreadException, Sub(s, e) Console.Error.WriteLine(e.Exception)
+                                     made = New Control()
+                                     Dim handle As IntPtr = made.Handle
+                                     Dim dialogs As New System.Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
+                                     AddHandler dialogs.Tick, AddressOf AnswerTick
+                                 Catch ex As Exception
+                                     failure = ex
+                                 End Try
                                  ready.Set()
-                                 Application.Run()
+                                 If failure Is Nothing Then Application.Run()
                              End Sub)
         ui.SetApartmentState(ApartmentState.STA)
         ui.IsBackground = True
         ui.Start()
         ready.Wait()
+        If failure IsNot Nothing Then Throw New InvalidOperationException("The UI thread did not start", failure)
         Return made
     End Function
 
@@ -156,7 +162,8 @@ Friend Module Program
         Saved.HomePage = Page("Home")
     End Sub
 
-    ''' <summary>Closes every window, then starts the program through Startup. Settings are kept.</summary>
+    ''' <summary>Closes every window, then starts the program through Startup. Settings are kept.
+    ''' The main window opens at once unless a password is set: then Startup asks for it.</summary>
     Function Restart() As EvsaVex.Form1
         For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
             open.Dispose()
@@ -164,10 +171,16 @@ Friend Module Program
         ' A new start is a new process for the engine too: the handlers of the earlier start go.
         GetType(Gecko.LauncherDialog).GetField("Download", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
         Forms.Startup.Show()
-        WaitFor(Function() Forms.Form1.Visible)
+        WaitFor(Function() Forms.Startup.Visible OrElse Main().Visible)
         started = True
         Return Main()
     End Function
+
+    ''' <summary>Calls a control's protected On... method, which raises its event as the user's
+    ''' click or key does.</summary>
+    Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
 
     ''' <summary>The running program with default settings and one tab on the home page.</summary>
     Function Fresh() As EvsaVex.Form1

@@ -1,5 +1,4 @@
 Imports System.Diagnostics
-Imports System.Reflection
 
 ''' <summary>
 ''' Jobs 2, 4, 9, 10, 11, 12, 15, 21, 23 and 26 of shared/JOBS.md through the program's own menus,
@@ -13,11 +12,8 @@ Public Class JobsTests
         Ui.Run(Sub()
                    ResetSettings()
                    Saved.Password = "open sesame"
-                   For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                       open.Dispose()
-                   Next
+                   Restart()
                    Dim gate = Forms.Startup
-                   gate.Show()
                    Pump(300)
                    Assert.True(gate.Visible)
                    Assert.False(Main.Visible)
@@ -444,11 +440,6 @@ Public Class JobsTests
     Private Shared Sub Press(ByVal item As ToolStripItem, ByVal key As Keys)
         Raise(item, "OnKeyDown", New KeyEventArgs(key))
         Raise(item, "OnKeyUp", New KeyEventArgs(key))
-    End Sub
-
-    ''' <summary>Calls a control's protected On... method, which raises its event.</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
     ''' <summary>Gives the main window the X input focus, which makes it the active window.</summary>
