@@ -131,8 +131,8 @@ namespace Gecko
 
 	class LocalFile : nsILocalFile
 	{
-		public string Path;
-		public void InitWithPath(nsAString filePath) { Path = filePath.Value; }
+		string path;
+		public void InitWithPath(nsAString filePath) { path = filePath.Value; }
 	}
 
 	public interface nsIRequest { }
@@ -189,7 +189,7 @@ namespace Gecko
 
 		public void SaveURI(nsIURI aURI, object aCacheKey, nsIURI aReferrer, object aPostData, string aExtraHeaders, object aFile, object aPrivacyContext)
 		{
-			string target = aFile is Uri ? ((Uri)aFile).Value.LocalPath : ((LocalFile)aFile).Path;
+			string target = ((Uri)aFile).Value.LocalPath;
 			if (listener != null) listener.OnStateChange(null, null, STATE_START, 0);
 			int status = 0;
 			try
