@@ -80,6 +80,11 @@ Public Class BrowsingTests
                    AddressBox.Text = "about:browselorerCredits"
                    main.ToolStripComboBox1_KeyDown(AddressBox, New KeyEventArgs(Keys.Enter))
                    Assert.Equal("EvsaVex Credits", Browser().DocumentTitle)
+
+                   ' An address typed without a scheme but with a port is taken as http.
+                   AddressBox.Text = Serve("/typed.html", "text/html", Text.Encoding.UTF8.GetBytes("<title>Typed</title>" & vbLf)).Substring("http://".Length)
+                   main.ToolStripComboBox1_KeyDown(AddressBox, New KeyEventArgs(Keys.Enter))
+                   Assert.Equal("Typed", Browser().DocumentTitle)
                End Sub)
     End Sub
 
@@ -128,7 +133,7 @@ Public Class BrowsingTests
                    Assert.True(WaitFor(Function() main.ToolStripButton16.Enabled))
                    main.ForwardToolStripMenuItem2.PerformClick()
                    Assert.Equal("Second", Browser().DocumentTitle)
-                   IO.File.WriteAllText(second, "<title>Second again</title>")
+                   IO.File.WriteAllText(second, "<title>Second again</title>" & vbLf)
                    main.ToolStripButton17.PerformClick()
                    Assert.Equal("Second again", Browser().DocumentTitle)
                    Assert.False(Browser().CanGoForward)
@@ -224,7 +229,7 @@ Public Class BrowsingTests
 
                    Saved.WebListEn = True
                    Saved.WebList.Add("127.0.0.1")
-                   Browser().Navigate(Serve("/blocked.html", "text/html", Text.Encoding.UTF8.GetBytes("<title>Site</title>")))
+                   Browser().Navigate(Serve("/blocked.html", "text/html", Text.Encoding.UTF8.GetBytes("<title>Site</title>" & vbLf)))
                    Assert.Equal("about:browselorerBlocked", Browser().Document.Uri)
                    Assert.Contains("website that you blocked", Browser().Document.Body.TextContent)
                End Sub)

@@ -135,10 +135,10 @@ Friend Module Program
         Return CType(Main.ToolStrip1.Items(6), EvsaVex.TxtBox)
     End Function
 
-    ''' <summary>A page on disk: its title and body.</summary>
+    ''' <summary>A page on disk: its title and body, ending with a newline as editors save it.</summary>
     Function Page(ByVal title As String, Optional ByVal body As String = "") As String
         Dim file As String = Path.Combine(Path.GetTempPath(), "evsavex-" & Guid.NewGuid().ToString("N") & ".html")
-        IO.File.WriteAllText(file, "<html><head><title>" & title & "</title></head><body>" & body & "</body></html>")
+        IO.File.WriteAllText(file, "<html><head><title>" & title & "</title></head><body>" & body & "</body></html>" & vbLf)
         Return file
     End Function
 

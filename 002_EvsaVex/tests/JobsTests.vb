@@ -315,7 +315,12 @@ Public Class JobsTests
                    Saved.MenubarVis = False
                    Raise(main, "OnKeyDown", alt)
                    Assert.False(main.MenuStrip1.Visible)
-                   Raise(Browser(), "OnKeyDown", alt)
+                   ' Alt pressed in the page, as a real key press, toggles the bar once.
+                   Activate()
+                   Browser().Focus()
+                   Xdotool("key Alt_L")
+                   Assert.True(WaitFor(Function() main.MenuStrip1.Visible, 2000))
+                   Pump(300)
                    Assert.True(main.MenuStrip1.Visible)
                End Sub)
     End Sub

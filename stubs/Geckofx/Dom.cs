@@ -90,6 +90,19 @@ namespace Gecko
 		{
 			Html = new HtmlDocument();
 			Html.LoadHtml(html);
+			// As the engine's parser does, what follows </html> (comments aside) goes into <body>.
+			var root = Html.DocumentNode.Element("html");
+			if (root != null)
+			{
+				var body = root.Element("body") ?? root.AppendChild(Html.CreateElement("body"));
+				for (HtmlNode after = root.NextSibling, next; after != null; after = next)
+				{
+					next = after.NextSibling;
+					if (after.NodeType == HtmlNodeType.Comment) continue;
+					after.Remove();
+					body.AppendChild(after);
+				}
+			}
 			Address = address;
 			ContentType = contentType;
 		}

@@ -263,7 +263,7 @@ namespace Gecko
 		}
 
 		/// <summary>Reads what an address points at: a file, an http(s) response, the downloads page,
-		/// a page's source. An address with no scheme is taken as http.</summary>
+		/// a page's source. An address with no scheme, or a host and port alone, is taken as http.</summary>
 		static void Fetch(ref string address, out byte[] data, out string type, out bool attachment)
 		{
 			attachment = false;
@@ -282,7 +282,7 @@ namespace Gecko
 				return;
 			}
 			if (Path.IsPathRooted(address) && !address.Contains("://")) address = new System.Uri(address).AbsoluteUri;
-			else if (!address.Contains(":")) address = "http://" + address;
+			else if (!address.Contains(":") || System.Text.RegularExpressions.Regex.IsMatch(address, @"^[\w.-]+:\d+([/?#]|$)")) address = "http://" + address;
 			var uri = new System.Uri(address);
 			if (uri.IsFile)
 			{
@@ -361,6 +361,10 @@ namespace Gecko
 			Invoke(e.Button == MouseButtons.Right ? DomContextMenu : DomClick, this, new DomMouseEventArgs(ToGecko(e.Button)));
 		}
 
+		/// <summary>The engine's page is a window of its own: the parent form's key preview never sees
+		/// its keys, only DomKeyDown does.</summary>
+		protected override bool ProcessKeyMessage(ref Message m) { return ProcessKeyEventArgs(ref m); }
+
 		protected override void OnKeyDown(KeyEventArgs e)
 		{
 			base.OnKeyDown(e);
@@ -391,7 +395,7 @@ namespace Gecko
 		public void SelectAll()
 		{
 			var active = document.ActiveElement;
-			if (Editable(active)) Select(Value(active), active); else Select(document.Body.TextContent, null);
+			if (Editable(active)) Select(Value(active), active); else Select(document.Body.TextContent.Trim(), null); // the page as shown: no whitespace at its ends
 		}
 
 		public void CopySelection() { if (selection != "") Clipboard.SetText(selection); }
