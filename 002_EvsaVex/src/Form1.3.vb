@@ -77,9 +77,9 @@ Partial Public Class Form1
         End While
     End Sub
     Public Sub CheckBlacklist(br As GeckoWebBrowser)
-        ' Skipped while the address box shows the block page's address, so the block page is not
-        ' checked again after it loads.
-        If My.Settings.WebListEn = True And DirectCast(ToolStrip1.Items(6), TxtBox).Text <> "about:browselorerBlocked" Then
+        ' Skipped while this browser shows the block page, so the block page is not checked again
+        ' after it loads.
+        If My.Settings.WebListEn = True And br.Url.ToString <> "about:browselorerBlocked" Then
             Try
                 Dim U As String = br.Document.Url.Host
                 For Each We As String In My.Settings.WebList
@@ -93,7 +93,7 @@ Partial Public Class Form1
 
             End Try
         End If
-        If My.Settings.WordListEn = True And DirectCast(ToolStrip1.Items(6), TxtBox).Text <> "about:browselorerBlocked" Then
+        If My.Settings.WordListEn = True And br.Url.ToString <> "about:browselorerBlocked" Then
             Try
                 For Each rer As String In My.Settings.WordList
                     ' Title and word are lowercased and padded with spaces, so only whole words
@@ -178,7 +178,7 @@ Partial Public Class Form1
     Public Sub Chos(sender As Object, e As TxtBox.ChosenEventArgs)
         ' The credits address opens the credits view through its menu handler instead of
         ' navigating.
-        If ToolStrip1.Items(6).Text = "about:browselorerCredits" = True Then
+        If e.Value = "about:browselorerCredits" = True Then
             CreditsToolStripMenuItem_Click(Nothing, Nothing)
         Else
             DirectCast(TabControl1.SelectedTab.Controls.Item(0), GeckoWebBrowser).Navigate(e.Value)

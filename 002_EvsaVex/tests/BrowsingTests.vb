@@ -117,6 +117,12 @@ Public Class BrowsingTests
                    main.ToolStripTextBox3.Text = Path.GetFileNameWithoutExtension(found)
                    Raise(main.ToolStripTextBox3, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                    Assert.Equal("Found it", Browser().DocumentTitle)
+
+                   Forms.Settings.Show()
+                   Raise(Forms.Settings.Label5, "OnClick", EventArgs.Empty)
+                   Assert.True(WaitFor(Function() Forms.Settings.Label9.Text = "Yahoo Web Search"))
+                   main.ToolStripButton21.PerformClick()
+                   Assert.Equal("http://search.yahoo.com/search?p=" & main.ToolStripTextBox3.Text, Browser().Document.Uri)
                End Sub)
     End Sub
 

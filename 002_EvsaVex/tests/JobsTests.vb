@@ -35,7 +35,7 @@ Public Class JobsTests
 
     ' Job 4: the address box lists visited pages whose address or title holds the typed text (all of
     ' them for Down in the empty box), most visited first, then in the order of their first visit;
-    ' a click, Enter after Down and Alt+1 each open a listed page.
+    ' a click, Enter after Down and Alt+1 each open a listed page; the credits entry opens the credits page.
     <Fact>
     Public Sub AddressBoxSuggestsVisitedPagesAndEachWayOfChoosingOpensOne()
         Ui.Run(Sub()
@@ -66,6 +66,13 @@ Public Class JobsTests
                    Suggest("crumble", Url(crumble))
                    Press(box, Keys.D1 Or Keys.Alt)
                    Assert.Equal(Url(crumble), Browser().Url.AbsoluteUri)
+
+                   main.CreditsToolStripMenuItem.PerformClick()
+                   Browser().Navigate(pie)
+                   Suggest("credits", "about:browselorerCredits")
+                   row = main.txtlb.GetItemRectangle(0)
+                   Raise(main.txtlb, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, row.X + 5, row.Y + 3, 0))
+                   Assert.Equal("EvsaVex Credits", Browser().DocumentTitle)
                End Sub)
     End Sub
 

@@ -214,10 +214,13 @@ Public Class SettingsTests
                    Assert.Equal({"localhost"}, s.WebListBox.Items.Cast(Of String)())
                    Assert.Equal("about:browselorerBlocked", Load(Page("A Forbidden Page")).Document.Uri)
                    Assert.Equal(BlockedTitle, Browser().DocumentTitle)
-                   ' The check is skipped while the address box shows the block page, so a page
-                   ' comes between two blocked ones.
                    Assert.Equal("Allowed", Load(Page("Allowed")).DocumentTitle)
                    Assert.Equal(BlockedTitle, Load("http://localhost:1/").DocumentTitle)
+                   ' A word of the block page's own title blocks the page once.
+                   s.Button45.PerformClick()
+                   s.TextBox8.Text = "webpage"
+                   s.Button52.PerformClick()
+                   Assert.Equal(BlockedTitle, Load(Page("My webpage")).DocumentTitle)
                End Sub)
     End Sub
 
