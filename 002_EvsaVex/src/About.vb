@@ -3,17 +3,18 @@ Public Class About
     ''' Returns "" when no line starts with the identifier and a colon.
     ''' </summary>
     Public Function ReadVal(ByVal File As String, ByVal Identifier As String) As String
-        Dim sr As New IO.StreamReader(File)
-        ReadVal = ""
-        While sr.Peek() <> -1
-            Dim ln As String = sr.ReadLine()
-            ' The identifier match ignores case.
-            If ln.ToLower.StartsWith(Identifier.ToLower + ":") Then
-                ' The last matching line wins, and text after the colon is kept as is, with any
-                ' leading space. For example, "Name:Wood" with identifier "name" gives "Wood".
-                ReadVal = ln.Substring(Identifier.Length + 1)
-            End If
-        End While
+        Using sr As New IO.StreamReader(File)
+            ReadVal = ""
+            While sr.Peek() <> -1
+                Dim ln As String = sr.ReadLine()
+                ' The identifier match ignores case.
+                If ln.ToLower.StartsWith(Identifier.ToLower + ":") Then
+                    ' The last matching line wins, and text after the colon is kept as is, with any
+                    ' leading space. For example, "Name:Wood" with identifier "name" gives "Wood".
+                    ReadVal = ln.Substring(Identifier.Length + 1)
+                End If
+            End While
+        End Using
     End Function
     Private Sub About_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim THEME As String

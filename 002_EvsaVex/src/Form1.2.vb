@@ -56,9 +56,10 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub Loading(ByVal sender As System.Object, ByVal e As Gecko.GeckoProgressEventArgs)
 
-        ' Value must stay within Minimum and Maximum, so Maximum is set first. For example, 40 of
-        ' 200 fills one fifth of the bar.
-        ToolStripProgressBar2.Maximum = CInt(e.MaximumProgress)
+        ' Value must stay within Minimum and Maximum, so Maximum is set first, never below the
+        ' current progress: an unknown total (-1) fills the bar. For example, 40 of 200 fills one
+        ' fifth of the bar.
+        ToolStripProgressBar2.Maximum = CInt(Math.Max(e.MaximumProgress, e.CurrentProgress))
         ToolStripProgressBar2.Value = CInt(e.CurrentProgress)
 
     End Sub

@@ -36,7 +36,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub details(el As GeckoHtmlElement)
         While el IsNot Nothing
-            For Each elt As GeckoHtmlElement In el.GetElementsByTagName("details")
+            ' The collection is live and shrinks as elements are replaced, so a copy is walked.
+            For Each elt As GeckoHtmlElement In el.GetElementsByTagName("details").ToArray()
                 Dim div As GeckoElement = DirectCast(TabControl1.SelectedTab.Controls.Item(0), GeckoWebBrowser).Document.CreateElement("div")
                 Dim sumr As GeckoElement = DirectCast(TabControl1.SelectedTab.Controls.Item(0), GeckoWebBrowser).Document.CreateElement("span")
                 Dim cont As GeckoHtmlElement = DirectCast(TabControl1.SelectedTab.Controls.Item(0), GeckoWebBrowser).Document.CreateElement("div")
@@ -439,12 +440,12 @@ Partial Public Class Form1
             AddHandler newTab.DOMContentLoaded, AddressOf hist
             [int] += 1
             AddCB()
-            ' Hrefs with these schemes are used as they are. Any other href is joined to the page
-            ' address up to its last slash.
+            ' Hrefs with these schemes are used as they are. Any other href is resolved against the
+            ' page address, as the page itself would follow it.
             If DirectCast(DirectCast(sender, GeckoWebBrowser).Document, GeckoDomDocument).ActiveElement.GetAttribute("href").StartsWith("http://") = True Or DirectCast(DirectCast(sender, GeckoWebBrowser).Document, GeckoDomDocument).ActiveElement.GetAttribute("href").StartsWith("https://") = True Or DirectCast(DirectCast(sender, GeckoWebBrowser).Document, GeckoDomDocument).ActiveElement.GetAttribute("href").StartsWith("ftps://") = True Or DirectCast(DirectCast(sender, GeckoWebBrowser).Document, GeckoDomDocument).ActiveElement.GetAttribute("href").StartsWith("file://") = True Or DirectCast(DirectCast(sender, GeckoWebBrowser).Document, GeckoDomDocument).ActiveElement.GetAttribute("href").StartsWith("ftp://") = True Then
                 DirectCast(TabControl1.TabPages(TabControl1.TabCount - 1).Controls.Item(0), GeckoWebBrowser).Navigate(DirectCast(DirectCast(sender, GeckoWebBrowser).Document, GeckoDomDocument).ActiveElement.GetAttribute("href"))
             Else
-                DirectCast(TabControl1.TabPages(TabControl1.TabCount - 1).Controls.Item(0), GeckoWebBrowser).Navigate(DirectCast(sender, GeckoWebBrowser).Document.Uri.Substring(0, DirectCast(sender, GeckoWebBrowser).Document.Uri.LastIndexOf("/")) + "/" + DirectCast(DirectCast(sender, GeckoWebBrowser).Document, GeckoDomDocument).ActiveElement.GetAttribute("href"))
+                DirectCast(TabControl1.TabPages(TabControl1.TabCount - 1).Controls.Item(0), GeckoWebBrowser).Navigate(New Uri(DirectCast(sender, GeckoWebBrowser).Document.Url, DirectCast(DirectCast(sender, GeckoWebBrowser).Document, GeckoDomDocument).ActiveElement.GetAttribute("href")).AbsoluteUri)
             End If
         End If
     End Sub

@@ -147,7 +147,8 @@ Partial Public Class Form1
                 Dim webReq As Net.WebRequest = Net.WebRequest.Create(Url)
                 Dim webResp As Net.HttpWebResponse = DirectCast(webReq.GetResponse(), Net.HttpWebResponse)
                 Dim responseStream As Stream = webResp.GetResponseStream()
-                img = Image.FromStream(responseStream)
+                img = New Bitmap(Image.FromStream(responseStream))
+                webResp.Close()
             Catch ex As Exception
                 img = My.Resources.page5
             End Try
@@ -413,9 +414,9 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton21.Click
-        ' The query is placed between SE1 and SE2 as typed, with no encoding. Example: SE1 "…?q=",
-        ' text "cats", SE2 "" gives "…?q=cats".
-        DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).Navigate(My.Settings.SE1 & ToolStripTextBox3.Text & My.Settings.SE2)
+        ' The query is encoded and placed between SE1 and SE2. Example: SE1 "…?q=", text
+        ' "cats & dogs", SE2 "" gives "…?q=cats%20%26%20dogs".
+        DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).Navigate(My.Settings.SE1 & Uri.EscapeDataString(ToolStripTextBox3.Text) & My.Settings.SE2)
     End Sub
 
     Private Sub SaveDocumentAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveDocumentAsToolStripMenuItem.Click, SavePageAsToolStripMenuItem.Click

@@ -333,9 +333,9 @@ Partial Public Class Form1
 
     Private Sub ToolStripTextBox1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ToolStripTextBox1.KeyDown, ToolStripTextBox3.KeyDown
         If e.KeyCode = Keys.Enter Then
-            ' The query is placed between the two stored parts without encoding. For example, SE1
-            ' "a", text "b" and SE2 "c" give "abc".
-            DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).Navigate(My.Settings.SE1 + ToolStripTextBox3.Text + My.Settings.SE2)
+            ' The typed box's query is encoded and placed between the two stored parts. For
+            ' example, SE1 "a", text "b&c" and SE2 "d" give "ab%26cd".
+            DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).Navigate(My.Settings.SE1 + Uri.EscapeDataString(DirectCast(sender, ToolStripTextBox).Text) + My.Settings.SE2)
         End If
     End Sub
     ''' <summary>
@@ -388,7 +388,8 @@ Partial Public Class Form1
             Dim responsearr As System.Net.HttpWebResponse
             responsearr = DirectCast(tarr.GetResponse(), System.Net.HttpWebResponse)
             Dim icostream As IO.Stream = responsearr.GetResponseStream
-            Dim img As Image = Image.FromStream(icostream)
+            Dim img As Image = New Bitmap(Image.FromStream(icostream))
+            responsearr.Close()
             ToolStripButton2.Image = img
         Catch ex As Exception
             ' Any failure, such as no host, no response or a body that is not an image, falls back

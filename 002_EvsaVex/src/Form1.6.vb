@@ -113,8 +113,7 @@ Partial Public Class Form1
             ElseIf ci = 2 Then
                 My.Computer.Clipboard.SetFileDropList(CType(clipped, Collections.Specialized.StringCollection))
             ElseIf ci = 3 Then
-                Dim sourceFile As StreamReader = New StreamReader(CType(clipped, Stream))
-                My.Computer.Clipboard.SetAudio(sourceFile.CurrentEncoding.GetBytes(sourceFile.ReadToEnd()))
+                My.Computer.Clipboard.SetAudio(CType(clipped, Stream))
             Else
                 My.Computer.Clipboard.Clear()
             End If
@@ -464,7 +463,8 @@ Partial Public Class Form1
             Dim WebRequest = HttpWebRequest.Create(UrlString)
             Dim Webresponse As HttpWebResponse = WebRequest.GetResponse
             Dim WebStream = Webresponse.GetResponseStream
-            Dim img = Image.FromStream(WebStream)
+            Dim img = New Bitmap(Image.FromStream(WebStream))
+            Webresponse.Close()
             ToolStripButton2.Image = img
         Catch ex As Exception
             Dim img As Bitmap = My.Resources.page5

@@ -190,7 +190,7 @@ Public Class TxtBox
         ' every key press resets the count.
         If cdc = 2 Then
             bgw.CancelAsync()
-            bgw.RunWorkerAsync(lb.Items)
+            bgw.RunWorkerAsync(Me.Text)
             cdc = 0
             cdt.Stop()
         End If
@@ -227,7 +227,10 @@ Public Class TxtBox
     End Function
 
     Private Sub bgw_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim Array As ListBox.ObjectCollection = e.Argument
+        ' The search fills lst off the UI thread with the text typed when it started; bgw_Done
+        ' moves the result into the visible list.
+        Dim Array As ListBox.ObjectCollection = lst
+        Dim typed As String = CStr(e.Argument).ToLower
         Array.Clear()
         Dim n As Integer = 0
         Dim s As String
@@ -240,7 +243,7 @@ Public Class TxtBox
             ' History and HistoryN are read as parallel lists indexed by n. An entry is kept if
             ' its address or its HistoryN value contains the typed text, ignoring case, and
             ' neither it nor its form with a trailing "/" is already listed.
-            If (s.ToLower.Contains(Me.Text.ToLower) Or My.Settings.HistoryN(n).ToLower.Contains(Me.Text.ToLower)) AndAlso (Array.Contains(s) = False And Array.Contains(s + "/") = False) Then
+            If (s.ToLower.Contains(typed) Or My.Settings.HistoryN(n).ToLower.Contains(typed)) AndAlso (Array.Contains(s) = False And Array.Contains(s + "/") = False) Then
                 Dim ni As Integer = 0
                 Dim [cstr] As String
                 ' This finds the first entry with fewer visits, keeping the list in descending
@@ -259,6 +262,9 @@ Public Class TxtBox
     Private Sub bgw_Done(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
         If e.Cancelled = True Then
         ElseIf e.Error IsNot Nothing Then
+        Else
+            lb.Items.Clear()
+            lb.Items.AddRange(lst)
         End If
     End Sub
 

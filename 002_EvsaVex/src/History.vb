@@ -133,7 +133,8 @@ Public Class History
                         Dim fr As HttpWebResponse = CType(r.GetResponse(), HttpWebResponse)
                         Dim st As IO.Stream = fr.GetResponseStream()
                         Dim b As Image
-                        b = Image.FromStream(st)
+                        b = New Bitmap(Image.FromStream(st))
+                        fr.Close()
                         imageObject = b
 
 

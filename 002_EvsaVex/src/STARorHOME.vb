@@ -21,7 +21,8 @@ Public Class STARorHOME
         Dim favicon As Object
         Try
             Dim response As HttpWebResponse = DirectCast(WebRequest.Create("http://" & New Uri(TextBox2.Text).Host & "/favicon.ico").GetResponse(), HttpWebResponse)
-            favicon = Image.FromStream(response.GetResponseStream())
+            favicon = New Bitmap(Image.FromStream(response.GetResponseStream()))
+            response.Close()
         Catch ex As Exception
             favicon = My.Resources.page5
         End Try

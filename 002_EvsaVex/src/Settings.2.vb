@@ -67,7 +67,8 @@ Partial Public Class Settings
 
                 ' Load response stream into a Bitmap object.
                 Dim ico As Image
-                ico = Image.FromStream(ReceiveStream2)
+                ico = New Bitmap(Image.FromStream(ReceiveStream2))
+                myHttpWebResponse2.Close()
                 starIcon = ico
             Catch ex As Exception
                 ' Any failure falls back to the page5 resource: a bad URL, an HTTP error, a
@@ -213,9 +214,13 @@ Partial Public Class Settings
     End Sub
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
-        ' Writing the "NONE" marker removes the password. The old password is not asked for here.
-        My.Settings.Password = "NONE"
-        MsgBox("Success!")
+        ' Writing the "NONE" marker removes the password, once the old password is given.
+        If My.Settings.Password = TextBox6.Text Then
+            My.Settings.Password = "NONE"
+            MsgBox("Success!")
+        Else
+            MsgBox("This isn't your old password")
+        End If
     End Sub
 
     Private Sub Label21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label21.Click

@@ -178,7 +178,7 @@ Partial Public Class Settings
             Form1.StatusStrip1.BackColor = Color.White
             Form1.ToolStrip1.BackColor = Color.White
             Form1.MenuStrip1.BackgroundImage = My.Resources.texture5
-            ' Only this copy of the theme "5" branch uses texture52 for the status strip.
+            ' As at the start (Form1_Load), theme "5" gives the status strip texture52.
             Form1.StatusStrip1.BackgroundImage = My.Resources.texture52
             Form1.ToolStrip1.BackgroundImage = My.Resources.texture52
         ElseIf My.Settings.SelectedTheme = "6" Then

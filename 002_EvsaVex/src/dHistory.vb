@@ -5,6 +5,7 @@ Public Class dHistory
     '/// Logica ///
     Public Function init()
         ListView1.Items.Clear()
+        Label1.Text = ""
         Try
             Dim items As Integer = 0
             Dim ifitems As Integer = 0

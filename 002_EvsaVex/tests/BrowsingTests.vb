@@ -14,6 +14,18 @@ Friend Module Web
         Return "http://127.0.0.1:" & port & path
     End Function
 
+    ''' <summary>Requests for http://host/ (port 80) reach this server from now on, as if it ran there.</summary>
+    Sub Resolve(ByVal host As String)
+        WebRequest.RegisterPrefix("http://" & host & "/", New Here())
+    End Sub
+
+    Private Class Here
+        Implements IWebRequestCreate
+        Public Function Create(ByVal uri As Uri) As WebRequest Implements IWebRequestCreate.Create
+            Return WebRequest.CreateDefault(New Uri("http://127.0.0.1:" & port & uri.PathAndQuery))
+        End Function
+    End Class
+
     Private Function Listen() As Integer
         Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
         probe.Start()
@@ -108,21 +120,22 @@ Public Class BrowsingTests
     Public Sub SearchPutsTheTextBetweenTheEngineParts()
         Ui.Run(Sub()
                    Dim main = Fresh()
-                   main.ToolStripTextBox3.Text = "cats"
+                   main.ToolStripTextBox3.Text = "cats & dogs"
                    main.ToolStripButton21.PerformClick()
-                   Assert.Equal("http://www.google.com/search?q=cats&ie=utf-8&oe=utf-8&aq=t", Browser().Document.Uri)
+                   Assert.Equal("http://www.google.com/search?q=cats%20%26%20dogs&ie=utf-8&oe=utf-8&aq=t", Browser().Document.Uri)
                    Saved.SE1 = Path.GetDirectoryName(Page("x")) & "/"
                    Saved.SE2 = ".html"
                    Dim found As String = Page("Found it")
-                   main.ToolStripTextBox3.Text = Path.GetFileNameWithoutExtension(found)
-                   Raise(main.ToolStripTextBox3, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                   ' Enter in the Tools menu's search box searches for that box's text.
+                   main.ToolStripTextBox1.Text = Path.GetFileNameWithoutExtension(found)
+                   Raise(main.ToolStripTextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                    Assert.Equal("Found it", Browser().DocumentTitle)
 
                    Forms.Settings.Show()
                    Raise(Forms.Settings.Label5, "OnClick", EventArgs.Empty)
                    Assert.True(WaitFor(Function() Forms.Settings.Label9.Text = "Yahoo Web Search"))
                    main.ToolStripButton21.PerformClick()
-                   Assert.Equal("http://search.yahoo.com/search?p=" & main.ToolStripTextBox3.Text, Browser().Document.Uri)
+                   Assert.Equal("http://search.yahoo.com/search?p=cats%20%26%20dogs", Browser().Document.Uri)
                End Sub)
     End Sub
 
@@ -183,7 +196,7 @@ Public Class BrowsingTests
         Ui.Run(Sub()
                    Dim main = Fresh()
                    Dim target As String = Page("Target")
-                   Browser().Navigate(Page("Links", "<a href=""" & New Uri(target).AbsoluteUri & """>go</a>"))
+                   Browser().Navigate(Page("Links", "<a href=""" & New Uri(target).AbsoluteUri & """>go</a> <a href=""" & New Uri(target).AbsolutePath & """>root</a>"))
                    Dim home = Browser()
 
                    home.RequestNewWindow(Page("Popup"))
@@ -202,6 +215,10 @@ Public Class BrowsingTests
                    Assert.Equal(4, main.TabControl1.TabCount)
                    Assert.Equal("Target", CType(main.TabControl1.TabPages(3).Controls(0), Gecko.GeckoWebBrowser).DocumentTitle)
                    Assert.Equal("kept", Clipboard.GetText())
+
+                   ' A link from the site's root opens that page, not one below the current folder.
+                   Click(home, home.Document.GetElementsByTagName("a")(1), MouseButtons.Middle)
+                   Assert.Equal("Target", CType(main.TabControl1.TabPages(4).Controls(0), Gecko.GeckoWebBrowser).DocumentTitle)
                End Sub)
     End Sub
 
@@ -366,7 +383,7 @@ Public Class BrowsingTests
     Public Sub DetailsBecomeAClickableSummaryAndAHiddenBody()
         Ui.Run(Sub()
                    Fresh()
-                   Browser().Navigate(Page("Details", "<details><summary>More</summary><p>Hidden part</p></details>"))
+                   Browser().Navigate(Page("Details", "<details><summary>More</summary><p>Hidden part</p></details>" & vbLf & "<details><summary>Next</summary>Also hidden</details>"))
                    Assert.Equal(0, Browser().Document.GetElementsByTagName("details").Length)
                    Dim summary = Element("span")
                    Assert.Equal("More", summary.TextContent)
@@ -390,6 +407,9 @@ Public Class BrowsingTests
                    Assert.Equal(page5.GetPixel(3, 3), CType(main.ToolStripButton2.Image, Bitmap).GetPixel(3, 3))
                    Assert.True(main.ToolStripProgressBar2.Value > 0 AndAlso main.ToolStripProgressBar2.Value = main.ToolStripProgressBar2.Maximum)
                    Assert.True(WaitFor(Function() main.ToolStripStatusLabel2.Text = "Done"))
+                   ' The engine reports -1 when a page does not say its length.
+                   main.Loading(Browser(), New Gecko.GeckoProgressEventArgs(40, -1))
+                   Assert.Equal(40, main.ToolStripProgressBar2.Value)
                End Sub)
     End Sub
 End Class

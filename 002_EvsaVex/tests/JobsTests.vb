@@ -49,8 +49,14 @@ Public Class JobsTests
                    Dim box = AddressBox()
                    box.Focus()
                    box.Text = ""
-                   Press(box, Keys.Down)
-                   Assert.True(WaitFor(Function() main.txtlb.Visible AndAlso main.txtlb.Items.Count = 3))
+                   ' The search runs off the UI thread and must leave the window's controls alone.
+                   Control.CheckForIllegalCrossThreadCalls = True
+                   Try
+                       Press(box, Keys.Down)
+                       Assert.True(WaitFor(Function() main.txtlb.Visible AndAlso main.txtlb.Items.Count = 3))
+                   Finally
+                       Control.CheckForIllegalCrossThreadCalls = False
+                   End Try
                    Assert.Equal({Url(crumble), Url(pie), Url(bread)}, main.txtlb.Items.Cast(Of String)())
 
                    Suggest("apple", Url(crumble), Url(pie))
@@ -195,6 +201,64 @@ Public Class JobsTests
                        Xdotool("keyup ctrl")
                    End Try
                    Assert.Equal({Url(one), Url(two), Url(two), Url(one)}, TabUrls(main))
+               End Sub)
+    End Sub
+
+    ' Job 10: the site's icon shows for each of its stars, wherever the star bar is built, and for
+    ' each of its pages, however many requests go to the one server.
+    <Fact>
+    Public Sub EveryStarAndPageOfOneSiteShowsItsIcon()
+        Ui.Run(Sub()
+                   ResetSettings()
+                   Using red As New Bitmap(16, 16), png As New MemoryStream()
+                       Graphics.FromImage(red).Clear(Color.Red)
+                       red.Save(png, Imaging.ImageFormat.Png)
+                       Serve("/favicon.ico", "image/png", png.ToArray())
+                   End Using
+                   Resolve("127.0.0.1")
+                   Dim site = Serve("/site.html", "text/html", Text.Encoding.UTF8.GetBytes("<title>Site</title>" & vbLf))
+                   For Each name In {"A", "B", "C"}
+                       Saved.Stars.Add(site & "?" & name) : Saved.StarNames.Add(name)
+                   Next
+                   Dim main = Restart()
+                   Dim isRed = Function(image As Image) CType(image, Bitmap).GetPixel(3, 3).ToArgb() = Color.Red.ToArgb()
+                   Dim starIcons = Function() main.SBar.Items.Count = Saved.Stars.Count AndAlso main.SBar.Items.Cast(Of ToolStripItem)().All(Function(i) isRed(i.Image))
+                   Assert.True(starIcons())
+
+                   Browser().Navigate(site)
+                   Browser().Navigate(site & "?again")
+                   Assert.True(isRed(main.ToolStripButton2.Image))
+                   Click(main.SBar.Items(0), MouseButtons.Middle)
+                   For Each index In {0, 1, 0}
+                       main.TabControl1.SelectedIndex = index
+                   Next
+                   Assert.True(isRed(main.ToolStripButton2.Image))
+
+                   Dim s = Forms.Settings
+                   s.Show()
+                   s.TabControl1.SelectedIndex = 1
+                   s.TextBox2.Text = site & "?D"
+                   s.TextBox5.Text = "D"
+                   Answer("OK")
+                   s.Button7.PerformClick()
+                   Assert.True(starIcons())
+                   s.ListBox1.SelectedIndex = 3
+                   Answer("OK")
+                   s.Button9.PerformClick()
+                   Assert.True(starIcons())
+                   Answer("No")
+                   s.Button8.PerformClick()
+                   Assert.True(starIcons())
+
+                   Forms.History.Show()
+                   For Each row As ListViewItem In Forms.History.ListView1.Items
+                       row.Selected = row.SubItems(1).Text.StartsWith(site)
+                   Next
+                   Answer("Yes")
+                   Answer("OK")
+                   Forms.History.StarSelectedHistoryItemToolStripMenuItem.PerformClick()
+                   Assert.True(Saved.Stars.Count > 3)
+                   Assert.True(starIcons())
                End Sub)
     End Sub
 

@@ -38,8 +38,14 @@ Public Class SettingsTests
                    Forms.Startup.TextBox1.Text = "secret"
                    Forms.Startup.Button1.PerformClick()
                    Assert.True(WaitFor(Function() Main().Visible))
+                   ' Removing the password asks for it, as changing it does.
                    Answer("OK")
                    Open(2).Button13.PerformClick()
+                   Assert.Equal("secret", Saved.Password)
+                   Assert.EndsWith(": This isn't your old password", Answered.Last())
+                   Forms.Settings.TextBox6.Text = "secret"
+                   Answer("OK")
+                   Forms.Settings.Button13.PerformClick()
                    Assert.Equal("NONE", Saved.Password)
                    Assert.True(Restart().Visible)
                End Sub)

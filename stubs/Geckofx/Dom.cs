@@ -69,14 +69,15 @@ namespace Gecko
 		}
 	}
 
+	/// <summary>Live, as the engine's collections are: each read looks at the tree as it is now.</summary>
 	public class GeckoHtmlElementCollection : IEnumerable<GeckoHtmlElement>
 	{
-		readonly List<GeckoHtmlElement> items;
-		internal GeckoHtmlElementCollection(IEnumerable<HtmlNode> nodes) { items = nodes.Select(n => new GeckoHtmlElement(n)).ToList(); }
+		readonly IEnumerable<HtmlNode> nodes;
+		internal GeckoHtmlElementCollection(IEnumerable<HtmlNode> nodes) { this.nodes = nodes; }
 
-		public GeckoHtmlElement this[int index] { get { return items[index]; } }
-		public int Length { get { return items.Count; } }
-		public IEnumerator<GeckoHtmlElement> GetEnumerator() { return items.GetEnumerator(); }
+		public GeckoHtmlElement this[int index] { get { return new GeckoHtmlElement(nodes.ElementAt(index)); } }
+		public int Length { get { return nodes.Count(); } }
+		public IEnumerator<GeckoHtmlElement> GetEnumerator() { for (int i = 0; i < Length; i++) yield return this[i]; }
 		IEnumerator IEnumerable.GetEnumerator() { return GetEnumerator(); }
 	}
 
