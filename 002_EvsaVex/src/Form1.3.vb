@@ -124,7 +124,8 @@ Partial Public Class Form1
             Dim request As WebRequest = WebRequest.Create(fav)
             Dim response As HttpWebResponse = DirectCast(request.GetResponse(), HttpWebResponse)
             Dim responseStream As Stream = response.GetResponseStream()
-            pic = System.Drawing.Image.FromStream(responseStream)
+            pic = New Bitmap(System.Drawing.Image.FromStream(responseStream))
+            response.Close()
             ToolStripButton2.Image = pic
         Catch ex As Exception
             Dim pageIcon As System.Drawing.Bitmap = My.Resources.page5
@@ -390,8 +391,8 @@ Partial Public Class Form1
 
                 obj_Persist.SaveURI(internetSiteName, Nothing, Nothing, Nothing, Nothing, filePath, Nothing)
                 Dim chromePath As String = "chrome://mozapps/content/downloads/downloads.xul"
-                ' d is the same form on every download, and each download adds another browser to
-                ' it.
+                ' d is the same form on every download; its earlier browser is disposed before the
+                ' new one is added.
                 d.Icon = Icon
                 d.Text = "Downloads"
                 d.Width = 460
@@ -399,6 +400,7 @@ Partial Public Class Form1
                 Dim newMozillaBrowser As New GeckoWebBrowser
                 newMozillaBrowser.NoDefaultContextMenu = True
                 newMozillaBrowser.Dock = DockStyle.Fill
+                If d.Controls.Count > 0 Then d.Controls(0).Dispose()
                 d.Controls.Add(newMozillaBrowser)
                 newMozillaBrowser.Navigate(chromePath)
                 d.Show()

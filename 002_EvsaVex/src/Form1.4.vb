@@ -436,8 +436,9 @@ Partial Public Class Form1
 
         OpenFileDialog1.Title = "Open File"
 
-        OpenFileDialog1.ShowDialog()
-        DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).Navigate(OpenFileDialog1.FileName)
+        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).Navigate(OpenFileDialog1.FileName)
+        End If
 
     End Sub
 

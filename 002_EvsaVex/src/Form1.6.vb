@@ -285,6 +285,7 @@ Partial Public Class Form1
         Dim mb As New Gecko.GeckoWebBrowser
         mb.NoDefaultContextMenu = True 'Disables FireFox Context Menu
         mb.Dock = DockStyle.Fill
+        If d.Controls.Count > 0 Then d.Controls(0).Dispose()
         d.Controls.Add(mb)
         mb.Navigate(url)
         Try

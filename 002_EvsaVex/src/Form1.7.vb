@@ -186,6 +186,8 @@ Public Class TxtBox
 
     Private Sub CountTick(ByVal sender As Object, ByVal e As EventArgs)
         cdc += 1
+        ' A search that is still stopping is waited for: the count stays one short until it ends.
+        If cdc = 2 And bgw.IsBusy Then cdc = 1
         ' Two ticks of 545 ms mean a search starts about 1090 ms after the last key release, since
         ' every key press resets the count.
         If cdc = 2 Then

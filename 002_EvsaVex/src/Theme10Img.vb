@@ -93,14 +93,15 @@ Public Class Theme10Img
                         My.Computer.FileSystem.CopyFile(MenuBox.Text, FolderPath & "/" & Num.ToString & "theme10m.mkws", True)
                         My.Computer.FileSystem.CopyFile(ToolsBox.Text, FolderPath & "/" & Num.ToString & "theme10t.mkws", True)
                         My.Computer.FileSystem.CopyFile(StatusBox.Text, FolderPath & "/" & Num.ToString & "theme10s.mkws", True)
+                        ' The settings point at the copies only once all three load as images.
+                        Dim Menu As Image = Image.FromFile(FolderPath & "/" & Num.ToString & "theme10m.mkws")
+                        Dim Tools As Image = Image.FromFile(FolderPath & "/" & Num.ToString & "theme10t.mkws")
+                        Dim Status As Image = Image.FromFile(FolderPath & "/" & Num.ToString & "theme10s.mkws")
                         My.Settings.T10Menu = FolderPath & "/" & Num.ToString & "theme10m.mkws"
                         My.Settings.T10Tools = FolderPath & "/" & Num.ToString & "theme10t.mkws"
                         My.Settings.T10Status = FolderPath & "/" & Num.ToString & "theme10s.mkws"
                         My.Settings.SelectedTheme = "10"
                         Form1.ForeColor = Color.Black
-                        Dim Menu As Image = Image.FromFile(My.Settings.T10Menu)
-                        Dim Tools As Image = Image.FromFile(My.Settings.T10Tools)
-                        Dim Status As Image = Image.FromFile(My.Settings.T10Status)
                         Form1.MenuStrip1.BackColor = Color.White
                         Form1.StatusStrip1.BackColor = Color.White
                         Form1.ToolStrip1.BackColor = Color.White
