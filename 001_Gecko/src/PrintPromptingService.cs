@@ -26,6 +26,8 @@ namespace Gecko
 			{
 				// Requests the newer style of the Windows print dialog.
 				dialog.UseEXDialog = true;
+				// The document carries the chosen printer settings for Getdoc.
+				dialog.Document = new PrintDocument();
 
 				if (dialog.ShowDialog() != DialogResult.OK)
 				{
