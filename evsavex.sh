@@ -12,8 +12,8 @@ case "${1:-}" in
   test)
     xvfb-run -a dotnet test EvsaVex.slnx ;;
   start)
-    dotnet build 002_EvsaVex/src/EvsaVex.vbproj
-    exe=002_EvsaVex/src/bin/Debug/net48/EvsaVex.exe
+    dotnet build EvsaVex/src/EvsaVex.vbproj
+    exe=EvsaVex/src/bin/Debug/net48/EvsaVex.exe
     if [ -n "${DISPLAY:-}" ]; then mono "$exe"; else xvfb-run -a mono "$exe"; fi ;;
   *)
     echo "usage: $0 start|test" >&2; exit 2 ;;
