@@ -514,7 +514,7 @@ Partial Public Class Form1
     Private Sub PageSetupToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageSetupToolStripMenuItem.Click
 
         ' This only registers the print prompting factory with Gecko. No dialog opens here.
-        BaseNsFactory(Of PrintPromptingSericeFactory).Register()
+        BaseNsFactory(Of PrintPromptingServiceFactory).Register()
 
     End Sub
 

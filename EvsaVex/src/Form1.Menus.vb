@@ -308,7 +308,7 @@ Partial Public Class Form1
     Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem.Click
         ' The print-prompting factory is registered before each Print call. Any print error is
         ' swallowed.
-        BaseNsFactory(Of PrintPromptingSericeFactory).Register()
+        BaseNsFactory(Of PrintPromptingServiceFactory).Register()
         Try
             DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).Window.Print()
         Catch ex As Exception
@@ -323,7 +323,7 @@ Partial Public Class Form1
         If FormBorderStyle = Windows.Forms.FormBorderStyle.None Then
             fullscreen()
         End If
-        BaseNsFactory(Of PrintPromptingSericeFactory).Register()
+        BaseNsFactory(Of PrintPromptingServiceFactory).Register()
         Try
             DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).Window.Print()
         Catch ex As Exception

@@ -299,7 +299,7 @@ Public Class BrowsingTests
         Ui.Run(Sub()
                    Dim main = Fresh()
                    main.PageSetupToolStripMenuItem.PerformClick()
-                   Assert.IsType(Of Gecko.PrintPromptingService)(Gecko.Xpcom.GetService(Of Gecko.nsIPrintingPromptService)(Gecko.PrintPromptingSericeFactory.ContractID))
+                   Assert.IsType(Of Gecko.PrintPromptingService)(Gecko.Xpcom.GetService(Of Gecko.nsIPrintingPromptService)(Gecko.PrintPromptingServiceFactory.ContractID))
                    Answer("OK")
                    main.PrintToolStripMenuItem1.PerformClick()
                    Assert.Equal({"Print"}, Answered)

@@ -9,7 +9,7 @@ namespace Gecko
 	[ContractID(ContractID)]
 	[Guid("65C1D9B6-1F47-4C94-A04F-146C18F6FD68")]
 	[ComVisible(true)]
-	public class PrintPromptingSericeFactory : GenericOneClassNsFactory<PrintPromptingSericeFactory, PrintPromptingService>
+	public class PrintPromptingServiceFactory : GenericOneClassNsFactory<PrintPromptingServiceFactory, PrintPromptingService>
 	{
 		/// <summary>
 		/// Contract ID under which the browser looks up its printing prompt service, so registering
