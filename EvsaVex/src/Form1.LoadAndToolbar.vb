@@ -39,7 +39,7 @@ Partial Public Class Form1
             num = "Windows NT 6.2;" & wow64
         End If
 
-        d = New Form
+        downloads = New Form
 
         ' Example: 64-bit Windows 7 gives "Mozilla/5.0 (Windows NT 6.1; WOW64; rv:22.0)
         ' Gecko/20100101 Browselorer/3.0". The same string is written to the User branch too, so
@@ -52,7 +52,7 @@ Partial Public Class Form1
         ' The signon preferences are set before the login manager service is fetched below.
         Gecko.GeckoPreferences.Default("signon.SignonFileName") = "signons.txt"
 
-        z = Gecko.Xpcom.GetService(Of Gecko.nsILoginManager)("@mozilla.org/login-manager;1")
+        loginManager = Gecko.Xpcom.GetService(Of Gecko.nsILoginManager)("@mozilla.org/login-manager;1")
         ' LauncherDialog.Download is a single event, hooked once here for all tabs.
         AddHandler LauncherDialog.Download, AddressOf LauncherDialog_Download
 
@@ -87,12 +87,12 @@ Partial Public Class Form1
         AddHandler WebBrowser1.NewWindowExtended, AddressOf NWx
         AddHandler WebBrowser1.Navigated, AddressOf WebBrowser1_Navigated
         AddHandler WebBrowser1.CreateWindow2, AddressOf cw2
-        AddHandler WebBrowser1.DomContextMenu, AddressOf eshe
+        AddHandler WebBrowser1.DomContextMenu, AddressOf WebBrowser1_DomContextMenu
         AddHandler WebBrowser1.Navigating, AddressOf nving
-        AddHandler WebBrowser1.DomKeyDown, AddressOf ZeyDown
+        AddHandler WebBrowser1.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
         AddHandler WebBrowser1.Enter, AddressOf MenuStrip1_Leave
-        AddHandler WebBrowser1.DomClick, AddressOf mmm
-        AddHandler WebBrowser1.DomMouseDown, AddressOf BrowsD
+        AddHandler WebBrowser1.DomClick, AddressOf WebBrowser1_DomClick
+        AddHandler WebBrowser1.DomMouseDown, AddressOf WebBrowser1_DomMouseDown
         AddHandler WebBrowser1.DOMContentLoaded, AddressOf hist
 
         ' Here int goes from 0 to 1 for the first tab, matching TabCount.
@@ -161,7 +161,7 @@ Partial Public Class Form1
             ' the text.
             If x.Text.Length > 30 Then
                 x.AutoSize = False
-                x.Width = "180"
+                x.Width = 180
             End If
 
             x.TextAlign = ContentAlignment.TopLeft
@@ -277,18 +277,18 @@ Partial Public Class Form1
 
             Me.ForeColor = Color.Black
 
-            ' Image.FromFile keeps each file locked while the image is held in m, t and s.
-            m = Bitmap.FromFile(My.Settings.T10Menu)
-            t = Bitmap.FromFile(My.Settings.T10Tools)
-            s = Bitmap.FromFile(My.Settings.T10Status)
+            ' Image.FromFile keeps each file locked while the image is held in these fields.
+            menuImage = Bitmap.FromFile(My.Settings.T10Menu)
+            toolsImage = Bitmap.FromFile(My.Settings.T10Tools)
+            statusImage = Bitmap.FromFile(My.Settings.T10Status)
 
             MenuStrip1.BackColor = Color.White
             StatusStrip1.BackColor = Color.White
             ToolStrip1.BackColor = Color.White
 
-            MenuStrip1.BackgroundImage = m
-            StatusStrip1.BackgroundImage = s
-            ToolStrip1.BackgroundImage = t
+            MenuStrip1.BackgroundImage = menuImage
+            StatusStrip1.BackgroundImage = statusImage
+            ToolStrip1.BackgroundImage = toolsImage
 
         End If
 
@@ -307,8 +307,7 @@ Partial Public Class Form1
             ' The reminder shows at every start while WTD is non-empty. Answering Yes clears it,
             ' but only in memory until the settings are saved.
             Dim dx = MsgBox(My.Settings.WTD & vbNewLine & "-----------------" & vbNewLine & "This message is delivred from WebPages ToDo addon. It will appear every time you open Browselorer until you remove it." & vbNewLine & "Do you want to remove it now?", MsgBoxStyle.YesNo, "WebPages ToDo : Reminder")
-            ' A Yes answer has the string form "Yes".
-            If dx.ToString = "Yes" Then
+            If dx = MsgBoxResult.Yes Then
 
                 My.Settings.WTD = ""
                 MsgBox("Done!", MsgBoxStyle.OkOnly, "WebPages ToDo : Reminder")
@@ -320,7 +319,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ToolStripButton8_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton22.Click
+    Private Sub ToolStripButton22_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton22.Click
 
         ' Timer2 stays off while a tab is being created. The close paths turn it back on.
         Timer2.Enabled = False
@@ -348,11 +347,11 @@ Partial Public Class Form1
         AddHandler WebBrowser1.NewWindowExtended, AddressOf NWx
         AddHandler WebBrowser1.Navigated, AddressOf WebBrowser1_Navigated
         AddHandler WebBrowser1.CreateWindow2, AddressOf cw2
-        AddHandler WebBrowser1.DomContextMenu, AddressOf eshe
+        AddHandler WebBrowser1.DomContextMenu, AddressOf WebBrowser1_DomContextMenu
         AddHandler WebBrowser1.Navigating, AddressOf nving
-        AddHandler WebBrowser1.DomKeyDown, AddressOf ZeyDown
+        AddHandler WebBrowser1.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
         AddHandler WebBrowser1.Enter, AddressOf MenuStrip1_Leave
-        AddHandler WebBrowser1.DomClick, AddressOf mmm
+        AddHandler WebBrowser1.DomClick, AddressOf WebBrowser1_DomClick
         AddHandler WebBrowser1.DOMContentLoaded, AddressOf hist
 
         int += 1
@@ -367,7 +366,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ToolStripButton9_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton23.Click
+    Private Sub ToolStripButton23_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton23.Click
 
         ' The last remaining tab is never closed.
         If TabControl1.TabPages.Count = 1 Then
@@ -388,13 +387,13 @@ Partial Public Class Form1
         Timer2.Enabled = True
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton15.Click
+    Private Sub ToolStripButton15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton15.Click
         DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).GoBack()
     End Sub
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton16.Click
+    Private Sub ToolStripButton16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton16.Click
         DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).GoForward()
     End Sub
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton17.Click
+    Private Sub ToolStripButton17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton17.Click
         ' The same button stops a page that is loading and reloads one that is idle.
         If DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).IsBusy Then
             DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).Stop()
@@ -402,10 +401,10 @@ Partial Public Class Form1
             DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).Reload()
         End If
     End Sub
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton19.Click
+    Private Sub ToolStripButton19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton19.Click
         DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).Navigate(My.Settings.HomePage)
     End Sub
-    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton20.Click
+    Private Sub ToolStripButton20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton20.Click
         ' This pseudo-address is handled locally and is never passed to the browser.
         If ToolStrip1.Items.Item(6).Text = "about:browselorerCredits" Then
             CreditsToolStripMenuItem_Click(Nothing, Nothing)
@@ -413,7 +412,7 @@ Partial Public Class Form1
             DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).Navigate(ToolStrip1.Items.Item(6).Text)
         End If
     End Sub
-    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton21.Click
+    Private Sub ToolStripButton21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton21.Click
         ' The query is encoded and placed between SE1 and SE2. Example: SE1 "…?q=", text
         ' "cats & dogs", SE2 "" gives "…?q=cats%20%26%20dogs".
         DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).Navigate(My.Settings.SE1 & Uri.EscapeDataString(ToolStripTextBox3.Text) & My.Settings.SE2)
@@ -475,11 +474,11 @@ Partial Public Class Form1
         AddHandler WebBrowser1.NewWindowExtended, AddressOf NWx
         AddHandler WebBrowser1.Navigated, AddressOf WebBrowser1_Navigated
         AddHandler WebBrowser1.CreateWindow2, AddressOf cw2
-        AddHandler WebBrowser1.DomContextMenu, AddressOf eshe
+        AddHandler WebBrowser1.DomContextMenu, AddressOf WebBrowser1_DomContextMenu
         AddHandler WebBrowser1.Navigating, AddressOf nving
-        AddHandler WebBrowser1.DomKeyDown, AddressOf ZeyDown
+        AddHandler WebBrowser1.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
         AddHandler WebBrowser1.Enter, AddressOf MenuStrip1_Leave
-        AddHandler WebBrowser1.DomClick, AddressOf mmm
+        AddHandler WebBrowser1.DomClick, AddressOf WebBrowser1_DomClick
         AddHandler WebBrowser1.DOMContentLoaded, AddressOf hist
 
         int += 1

@@ -117,7 +117,7 @@ Partial Public Class Form1
     Private Sub ViewPageSourceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewPageSourceToolStripMenuItem.Click, ViewPageSourceToolStripMenuItem2.Click
         DirectCast(TabControl1.SelectedTab.Controls(0), GeckoWebBrowser).ViewSource()
     End Sub
-    Private Sub ListBox1_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles StarredToolStripMenuItem.DropDownItemClicked
+    Private Sub StarredToolStripMenuItem_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles StarredToolStripMenuItem.DropDownItemClicked
         ' With Ctrl held, the starred page opens in a new tab. Otherwise it replaces the page in
         ' the current tab.
         If My.Computer.Keyboard.CtrlKeyDown Then
@@ -136,11 +136,11 @@ Partial Public Class Form1
             AddHandler wb.NewWindowExtended, AddressOf NWx
             AddHandler wb.Navigated, AddressOf WebBrowser1_Navigated
             AddHandler wb.CreateWindow2, AddressOf cw2
-            AddHandler wb.DomContextMenu, AddressOf eshe
+            AddHandler wb.DomContextMenu, AddressOf WebBrowser1_DomContextMenu
             AddHandler wb.Navigating, AddressOf nving
-            AddHandler wb.DomKeyDown, AddressOf ZeyDown
+            AddHandler wb.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
             AddHandler wb.Enter, AddressOf MenuStrip1_Leave
-            AddHandler wb.DomClick, AddressOf mmm
+            AddHandler wb.DomClick, AddressOf WebBrowser1_DomClick
             AddHandler wb.DOMContentLoaded, AddressOf hist
             ' This counts only tabs opened through this path.
             [int] += 1
@@ -211,8 +211,7 @@ Partial Public Class Form1
         gb1.Text = "General Information"
         gb1.Margin = New Padding(5)
         gb1.Dock = DockStyle.Top
-        ' The string is converted to Integer at run time, giving 120 pixels.
-        gb1.Height = "120"
+        gb1.Height = 120
         lab1 = New Label
         lab1.AutoSize = True
         lab1.Text = generaltext
@@ -232,13 +231,13 @@ Partial Public Class Form1
             gb2.Text = "Detailed History"
             gb2.Margin = New Padding(5)
             gb2.Dock = DockStyle.Top
-            gb2.Height = "77"
+            gb2.Height = 77
             Dim StartSearch_Btn As New Button
             StartSearch_Btn.Text = "Detailed History"
-            StartSearch_Btn.Width = "100"
-            StartSearch_Btn.Height = "40"
+            StartSearch_Btn.Width = 100
+            StartSearch_Btn.Height = 40
             StartSearch_Btn.Dock = DockStyle.Top
-            AddHandler StartSearch_Btn.Click, AddressOf ToolStripButton2_Click_1
+            AddHandler StartSearch_Btn.Click, AddressOf ToolStripButton2_Click
             gb2.Controls.Add(StartSearch_Btn)
             pff.Controls.Add(gb2)
 
@@ -394,8 +393,7 @@ Partial Public Class Form1
         Catch ex As Exception
             ' Any failure, such as no host, no response or a body that is not an image, falls back
             ' to the built-in page icon.
-            Dim img As Bitmap = My.Resources.page5
-            ToolStripButton2.Image = img
+            ToolStripButton2.Image = My.Resources.page5
         End Try
     End Sub
 

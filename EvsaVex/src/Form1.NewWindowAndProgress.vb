@@ -12,41 +12,41 @@ Partial Public Class Form1
         ' Cancelling stops the browser from making a separate window for the request.
         e.Cancel = True
         Timer2.Enabled = False
-        Dim xxx As eWebbrowser
-        Dim rss As String
-        rss = e.Url
-        xxx = New eWebbrowser
+        Dim newTab As eWebbrowser
+        Dim url As String
+        url = e.Url
+        newTab = New eWebbrowser
         ' TabPages.Add appends, so the new page sits at TabCount - 1, and the lines below rely on
         ' that index.
         TabControl1.TabPages.Add("                                                                                                                                                                                                                              ")
-        xxx.Name = "Web Browser"
-        xxx.Dock = DockStyle.Fill
-        xxx.NoDefaultContextMenu = True
-        xxx.ContextMenuStrip = ContextMenuStrip1
+        newTab.Name = "Web Browser"
+        newTab.Dock = DockStyle.Fill
+        newTab.NoDefaultContextMenu = True
+        newTab.ContextMenuStrip = ContextMenuStrip1
         ' The browser is the first control on the new page, which is why Controls(0) finds it
         ' before navigation.
-        TabControl1.TabPages(TabControl1.TabCount - 1).Controls.Add(xxx)
+        TabControl1.TabPages(TabControl1.TabCount - 1).Controls.Add(newTab)
 
-        AddHandler xxx.ProgressChanged, AddressOf Loading
-        AddHandler xxx.DocumentCompleted, AddressOf Done
+        AddHandler newTab.ProgressChanged, AddressOf Loading
+        AddHandler newTab.DocumentCompleted, AddressOf Done
         ' Wiring NWx again here handles pop-ups from this tab in the same way, however many levels
         ' deep.
-        AddHandler xxx.NewWindowExtended, AddressOf NWx
-        AddHandler xxx.Navigated, AddressOf WebBrowser1_Navigated
-        AddHandler xxx.CreateWindow2, AddressOf cw2
-        AddHandler xxx.DomContextMenu, AddressOf eshe
-        AddHandler xxx.Navigating, AddressOf nving
-        AddHandler xxx.DomKeyDown, AddressOf ZeyDown
-        AddHandler xxx.Enter, AddressOf MenuStrip1_Leave
-        AddHandler xxx.DomClick, AddressOf mmm
-        AddHandler xxx.DOMContentLoaded, AddressOf hist
+        AddHandler newTab.NewWindowExtended, AddressOf NWx
+        AddHandler newTab.Navigated, AddressOf WebBrowser1_Navigated
+        AddHandler newTab.CreateWindow2, AddressOf cw2
+        AddHandler newTab.DomContextMenu, AddressOf WebBrowser1_DomContextMenu
+        AddHandler newTab.Navigating, AddressOf nving
+        AddHandler newTab.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
+        AddHandler newTab.Enter, AddressOf MenuStrip1_Leave
+        AddHandler newTab.DomClick, AddressOf WebBrowser1_DomClick
+        AddHandler newTab.DOMContentLoaded, AddressOf hist
 
         int += 1
         AddCB()
 
         ' Navigation starts only after every handler is attached, so the first load's progress and
         ' completion events reach them. The cast needs eWebbrowser to be a GeckoWebBrowser.
-        CType(TabControl1.TabPages(TabControl1.TabCount - 1).Controls(0), Gecko.GeckoWebBrowser).Navigate(rss)
+        CType(TabControl1.TabPages(TabControl1.TabCount - 1).Controls(0), Gecko.GeckoWebBrowser).Navigate(url)
 
     End Sub
 

@@ -128,8 +128,7 @@ Partial Public Class Form1
             response.Close()
             ToolStripButton2.Image = pic
         Catch ex As Exception
-            Dim pageIcon As System.Drawing.Bitmap = My.Resources.page5
-            ToolStripButton2.Image = pageIcon
+            ToolStripButton2.Image = My.Resources.page5
         End Try
 
         Dim jsv As JsVal
@@ -163,11 +162,11 @@ Partial Public Class Form1
         AddHandler newTab.NewWindowExtended, AddressOf NWx
         AddHandler newTab.Navigated, AddressOf WebBrowser1_Navigated
         AddHandler newTab.CreateWindow2, AddressOf cw2
-        AddHandler newTab.DomContextMenu, AddressOf eshe
+        AddHandler newTab.DomContextMenu, AddressOf WebBrowser1_DomContextMenu
         AddHandler newTab.Navigating, AddressOf nving
-        AddHandler newTab.DomKeyDown, AddressOf ZeyDown
+        AddHandler newTab.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
         AddHandler newTab.Enter, AddressOf MenuStrip1_Leave
-        AddHandler newTab.DomClick, AddressOf mmm
+        AddHandler newTab.DomClick, AddressOf WebBrowser1_DomClick
         AddHandler newTab.DOMContentLoaded, AddressOf hist
         ' [int] is raised once for each tab opened.
         [int] += 1
@@ -301,11 +300,11 @@ Partial Public Class Form1
     End Sub
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Only a single tab closes without asking. Answering No keeps the form open.
-        If CDbl(TabControl1.TabCount.ToString) = 1 Then
+        If TabControl1.TabCount = 1 Then
         Else
             Dim choice As MsgBoxResult
             choice = MsgBox("You are opening more than one tab, are you sure you want to close them all ?", MsgBoxStyle.YesNo, "EvsaVex")
-            If choice.ToString = "No" Then
+            If choice = MsgBoxResult.No Then
                 e.Cancel = True
             Else
                 e.Cancel = False
@@ -314,7 +313,7 @@ Partial Public Class Form1
     End Sub
     Public Sub ent(sender As Object, e As EventArgs)
         Timer2.Enabled = False
-        ' fc is set by a page click in mmm, so only the first entry after a click selects all.
+        ' fc is set by a page click in WebBrowser1_DomClick, so only the first entry after a click selects all.
         If fc = True Then
             DirectCast(ToolStrip1.Items(6), TxtBox).SelectAll()
             fc = False
@@ -343,11 +342,11 @@ Partial Public Class Form1
             AddHandler newTab.NewWindowExtended, AddressOf NWx
             AddHandler newTab.Navigated, AddressOf WebBrowser1_Navigated
             AddHandler newTab.CreateWindow2, AddressOf cw2
-            AddHandler newTab.DomContextMenu, AddressOf eshe
+            AddHandler newTab.DomContextMenu, AddressOf WebBrowser1_DomContextMenu
             AddHandler newTab.Navigating, AddressOf nving
-            AddHandler newTab.DomKeyDown, AddressOf ZeyDown
+            AddHandler newTab.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
             AddHandler newTab.Enter, AddressOf MenuStrip1_Leave
-            AddHandler newTab.DomClick, AddressOf mmm
+            AddHandler newTab.DomClick, AddressOf WebBrowser1_DomClick
             AddHandler newTab.DOMContentLoaded, AddressOf hist
             [int] += 1
             AddCB()
@@ -391,20 +390,20 @@ Partial Public Class Form1
 
                 obj_Persist.SaveURI(internetSiteName, Nothing, Nothing, Nothing, Nothing, filePath, Nothing)
                 Dim chromePath As String = "chrome://mozapps/content/downloads/downloads.xul"
-                ' d is the same form on every download; its earlier browser is disposed before the
-                ' new one is added.
-                d.Icon = Icon
-                d.Text = "Downloads"
-                d.Width = 460
-                d.Height = 430
+                ' The downloads form is the same on every download; its earlier browser is disposed
+                ' before the new one is added.
+                downloads.Icon = Icon
+                downloads.Text = "Downloads"
+                downloads.Width = 460
+                downloads.Height = 430
                 Dim newMozillaBrowser As New GeckoWebBrowser
                 newMozillaBrowser.NoDefaultContextMenu = True
                 newMozillaBrowser.Dock = DockStyle.Fill
-                If d.Controls.Count > 0 Then d.Controls(0).Dispose()
-                d.Controls.Add(newMozillaBrowser)
+                If downloads.Controls.Count > 0 Then downloads.Controls(0).Dispose()
+                downloads.Controls.Add(newMozillaBrowser)
                 newMozillaBrowser.Navigate(chromePath)
-                d.Show()
-                d.Focus()
+                downloads.Show()
+                downloads.Focus()
 
             End If
 
@@ -412,7 +411,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Public Sub mmm(sender As Object, e As DomEventArgs)
+    Public Sub WebBrowser1_DomClick(sender As Object, e As DomEventArgs)
         If My.Settings.MenubarVis = False Then
             MenuStrip1.Visible = False
         End If
@@ -420,7 +419,7 @@ Partial Public Class Form1
         ' selected once.
         fc = True
         ' And binds tighter than Or, so this is (link and Ctrl and left button) or (link and
-        ' middle button). The mouse value comes from BrowsD on the preceding mouse event.
+        ' middle button). The mouse value comes from WebBrowser1_DomMouseDown on the preceding mouse event.
         If DirectCast(DirectCast(sender, GeckoWebBrowser).Document, GeckoDomDocument).ActiveElement.TagName.ToLower = "a" And My.Computer.Keyboard.CtrlKeyDown = True And mouse = "left" Or DirectCast(DirectCast(sender, GeckoWebBrowser).Document, GeckoDomDocument).ActiveElement.TagName.ToLower = "a" And mouse = "middle" Then
             Dim newTab As New eWebbrowser
             TabControl1.TabPages.Add("                                                                                                                                                                                                                              ")
@@ -434,11 +433,11 @@ Partial Public Class Form1
             AddHandler newTab.NewWindowExtended, AddressOf NWx
             AddHandler newTab.Navigated, AddressOf WebBrowser1_Navigated
             AddHandler newTab.CreateWindow2, AddressOf cw2
-            AddHandler newTab.DomContextMenu, AddressOf eshe
+            AddHandler newTab.DomContextMenu, AddressOf WebBrowser1_DomContextMenu
             AddHandler newTab.Navigating, AddressOf nving
-            AddHandler newTab.DomKeyDown, AddressOf ZeyDown
+            AddHandler newTab.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
             AddHandler newTab.Enter, AddressOf MenuStrip1_Leave
-            AddHandler newTab.DomClick, AddressOf mmm
+            AddHandler newTab.DomClick, AddressOf WebBrowser1_DomClick
             AddHandler newTab.DOMContentLoaded, AddressOf hist
             [int] += 1
             AddCB()
@@ -456,12 +455,12 @@ Partial Public Class Form1
     ''' Opens the page's context menu at the pointer, once a click: the browser's own
     ''' ContextMenuStrip may already have opened it.
     ''' </summary>
-    Public Sub eshe(sender As Object, e As DomMouseEventArgs)
+    Public Sub WebBrowser1_DomContextMenu(sender As Object, e As DomMouseEventArgs)
         If Not ContextMenuStrip1.Visible Then ContextMenuStrip1.Show(MousePosition)
     End Sub
 
-    Public Sub BrowsD(sender As Object, e As DomMouseEventArgs)
-        ' Any button other than left or middle clears the value, so the new-tab check in mmm
+    Public Sub WebBrowser1_DomMouseDown(sender As Object, e As DomMouseEventArgs)
+        ' Any button other than left or middle clears the value, so the new-tab check in WebBrowser1_DomClick
         ' fails.
         If e.Button = GeckoMouseButton.Left Then
             mouse = "left"

@@ -54,7 +54,7 @@ Partial Public Class Form1
         SBar.BackColor = StatusStrip1.BackColor
     End Sub
 
-    Private Sub Timer2_Tick_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         Try
             ' Item 6 of ToolStrip1 shows the current address. Errors while a tab has no document
             ' are ignored.
@@ -138,12 +138,12 @@ Partial Public Class Form1
         AddHandler WebBrowser3.NewWindowExtended, AddressOf Me.NWx
         AddHandler WebBrowser3.Navigated, AddressOf Me.WebBrowser1_Navigated 'Resets Stop Button to Refresh
         AddHandler WebBrowser3.CreateWindow2, AddressOf Me.cw2
-        AddHandler WebBrowser3.DomContextMenu, AddressOf Me.eshe 'Custom Context Menu
+        AddHandler WebBrowser3.DomContextMenu, AddressOf Me.WebBrowser1_DomContextMenu 'Custom Context Menu
         AddHandler WebBrowser3.Navigating, AddressOf Me.nving 'Sets Stop Button
-        AddHandler WebBrowser3.DomKeyDown, AddressOf Me.ZeyDown 'Shows Menu Bar On Alt
+        AddHandler WebBrowser3.DomKeyDown, AddressOf Me.WebBrowser1_DomKeyDown 'Shows Menu Bar On Alt
         ' Focus entering the page hides the menu bar unless MenubarVis keeps it shown.
         AddHandler WebBrowser3.Enter, AddressOf Me.MenuStrip1_Leave
-        AddHandler WebBrowser3.DomClick, AddressOf Me.mmm
+        AddHandler WebBrowser3.DomClick, AddressOf Me.WebBrowser1_DomClick
         AddHandler WebBrowser3.DOMContentLoaded, AddressOf Me.hist 'Adds to history
 
 
@@ -160,7 +160,7 @@ Partial Public Class Form1
         CType(TabControl1.SelectedTab.Controls(0), Gecko.GeckoWebBrowser).CopyLinkLocation()
     End Sub
 
-    Private Sub ToolStripDropDownButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindToolStripMenuItem1.Click, FindToolStripMenuItem.Click, FindToolStripMenuItem2.Click
+    Private Sub FindToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindToolStripMenuItem1.Click, FindToolStripMenuItem.Click, FindToolStripMenuItem2.Click
         ' Fullscreen is left first so the find dialog is not covered by the TopMost window.
         If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None Then fullscreen()
 
@@ -211,11 +211,11 @@ Partial Public Class Form1
             AddHandler WebBrowser3.NewWindowExtended, AddressOf Me.NWx
             AddHandler WebBrowser3.Navigated, AddressOf Me.WebBrowser1_Navigated 'Resets Stop Button to Refresh
             AddHandler WebBrowser3.CreateWindow2, AddressOf Me.cw2
-            AddHandler WebBrowser3.DomContextMenu, AddressOf Me.eshe 'Custom Context Menu
+            AddHandler WebBrowser3.DomContextMenu, AddressOf Me.WebBrowser1_DomContextMenu 'Custom Context Menu
             AddHandler WebBrowser3.Navigating, AddressOf Me.nving 'Sets Stop Button
-            AddHandler WebBrowser3.DomKeyDown, AddressOf Me.ZeyDown 'Shows Menu Bar On Alt
+            AddHandler WebBrowser3.DomKeyDown, AddressOf Me.WebBrowser1_DomKeyDown 'Shows Menu Bar On Alt
             AddHandler WebBrowser3.Enter, AddressOf Me.MenuStrip1_Leave
-            AddHandler WebBrowser3.DomClick, AddressOf Me.mmm
+            AddHandler WebBrowser3.DomClick, AddressOf Me.WebBrowser1_DomClick
             AddHandler WebBrowser3.DOMContentLoaded, AddressOf Me.hist 'Adds to history
 
 
@@ -278,35 +278,35 @@ Partial Public Class Form1
     'Menu Controls
     Private Sub DownloadsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadsToolStripMenuItem.Click
         Dim url As String = "chrome://mozapps/content/downloads/downloads.xul"
-        d.Icon = Icon
-        d.Text = "Downloads"
-        d.Width = 460
-        d.Height = 430
+        downloads.Icon = Icon
+        downloads.Text = "Downloads"
+        downloads.Width = 460
+        downloads.Height = 430
         Dim mb As New Gecko.GeckoWebBrowser
         mb.NoDefaultContextMenu = True 'Disables FireFox Context Menu
         mb.Dock = DockStyle.Fill
-        If d.Controls.Count > 0 Then d.Controls(0).Dispose()
-        d.Controls.Add(mb)
+        If downloads.Controls.Count > 0 Then downloads.Controls(0).Dispose()
+        downloads.Controls.Add(mb)
         mb.Navigate(url)
         Try
-            ' Show throws if d was disposed after an earlier close. In that case a new form is
-            ' built and shown.
-            d.Show()
+            ' Show throws if the downloads form was disposed after an earlier close. In that case a
+            ' new form is built and shown.
+            downloads.Show()
         Catch ex As Exception
-            d = New Form
-            d.Icon = Icon
-            d.Text = "Downloads"
-            d.Width = 460
-            d.Height = 430
+            downloads = New Form
+            downloads.Icon = Icon
+            downloads.Text = "Downloads"
+            downloads.Width = 460
+            downloads.Height = 430
             mb.NoDefaultContextMenu = True 'Disables FireFox Context Menu
             mb.Dock = DockStyle.Fill
-            d.Controls.Add(mb)
+            downloads.Controls.Add(mb)
             mb.Navigate(url)
-            d.Show()
-            d.Focus()
+            downloads.Show()
+            downloads.Focus()
         End Try
 
-        d.Focus()
+        downloads.Focus()
     End Sub
 
     'Image Context Menu Controls
@@ -340,7 +340,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' This covers Alt pressed inside the page, with the same rule as Form1_KeyDown.
     ''' </summary>
-    Sub ZeyDown(ByVal sender As Object, ByVal e As Gecko.DomKeyEventArgs)
+    Sub WebBrowser1_DomKeyDown(ByVal sender As Object, ByVal e As Gecko.DomKeyEventArgs)
         'For shows/hides menu bar
         If e.AltKey And Not e.CtrlKey And Not e.ShiftKey Then
             If My.Settings.MenubarVis = True Then
@@ -446,7 +446,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ToolStripButton2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click, ShowDetailedHistoryToolStripMenuItem.Click
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click, ShowDetailedHistoryToolStripMenuItem.Click
         If My.Settings.EnDHistory Then
             ' The current address is passed in before the form is shown. Nothing happens when
             ' EnDHistory is off.
@@ -468,8 +468,7 @@ Partial Public Class Form1
             Webresponse.Close()
             ToolStripButton2.Image = img
         Catch ex As Exception
-            Dim img As Bitmap = My.Resources.page5
-            ToolStripButton2.Image = img
+            ToolStripButton2.Image = My.Resources.page5
         End Try
     End Sub
 
@@ -581,11 +580,11 @@ Partial Public Class Form1
             AddHandler WebBrowser3.NewWindowExtended, AddressOf Me.NWx
             AddHandler WebBrowser3.Navigated, AddressOf Me.WebBrowser1_Navigated 'Resets Stop Button to Refresh
             AddHandler WebBrowser3.CreateWindow2, AddressOf Me.cw2
-            AddHandler WebBrowser3.DomContextMenu, AddressOf Me.eshe 'Custom Context Menu
+            AddHandler WebBrowser3.DomContextMenu, AddressOf Me.WebBrowser1_DomContextMenu 'Custom Context Menu
             AddHandler WebBrowser3.Navigating, AddressOf Me.nving 'Sets Stop Button
-            AddHandler WebBrowser3.DomKeyDown, AddressOf Me.ZeyDown 'Shows Menu Bar On Alt
+            AddHandler WebBrowser3.DomKeyDown, AddressOf Me.WebBrowser1_DomKeyDown 'Shows Menu Bar On Alt
             AddHandler WebBrowser3.Enter, AddressOf Me.MenuStrip1_Leave
-            AddHandler WebBrowser3.DomClick, AddressOf Me.mmm
+            AddHandler WebBrowser3.DomClick, AddressOf Me.WebBrowser1_DomClick
             AddHandler WebBrowser3.DOMContentLoaded, AddressOf Me.hist 'Adds to history
 
 

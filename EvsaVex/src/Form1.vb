@@ -141,9 +141,9 @@ Partial Public Class Form1
     Friend WithEvents SettingsToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents WebpagesToDoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
 
-    Dim m As Image
-    Dim t As Image
-    Dim s As Image
+    Dim menuImage As Image
+    Dim toolsImage As Image
+    Dim statusImage As Image
     Dim Ele As GeckoHtmlElement
     Dim img As GeckoHtmlElementCollection
     ''' <summary>
@@ -165,13 +165,13 @@ Partial Public Class Form1
     Private ttc As Byte = 0
     Dim ff As Boolean
     Dim fc As Boolean
-    Dim d As Form
+    Dim downloads As Form
     Dim mouse As String
     ''' <summary>
     ''' Public and with no initializer, so it is Nothing until assigned. Code that reaches it
     ''' through this form must expect that.
     ''' </summary>
-    Public z As Gecko.nsILoginManager
+    Public loginManager As Gecko.nsILoginManager
     Dim pff As Form
     ''' <summary>
     ''' Starting at an empty string rather than Nothing lets comparisons and Length checks run

@@ -139,10 +139,7 @@ Public Class History
 
 
                     Catch ex As Exception
-                        Dim NoPICb As Bitmap
-                        NoPICb = My.Resources.page5
-
-                        imageObject = NoPICb
+                        imageObject = My.Resources.page5
                     End Try
                     Form1.SBar.Items.Add(My.Settings.StarNames(i), imageObject)
 
@@ -152,7 +149,7 @@ Public Class History
                     ' Labels longer than 30 characters get a fixed width of 180 pixels.
                     If Sitem.Text.Length > 30 Then
                         Sitem.AutoSize = False
-                        Sitem.Width = "180"
+                        Sitem.Width = 180
                     End If
                     Sitem.TextAlign = ContentAlignment.TopLeft
                     Sitem.TextImageRelation = TextImageRelation.ImageBeforeText

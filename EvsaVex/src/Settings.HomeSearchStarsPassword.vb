@@ -19,8 +19,7 @@ Partial Public Class Settings
     ''' </summary>
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Dim ClearStars As MsgBoxResult = MsgBox("Are You Sure?", MsgBoxStyle.YesNo, "Browselorer Stars")
-        ' The enum name is compared as text; MsgBoxResult.Yes.ToString() gives "Yes".
-        If ClearStars.ToString = "Yes" Then
+        If ClearStars = MsgBoxResult.Yes Then
             ' Stars holds the URLs and StarNames the display names at the same index. Both are
             ' cleared together so their lengths stay equal.
             My.Settings.Stars.Clear()
@@ -73,8 +72,7 @@ Partial Public Class Settings
             Catch ex As Exception
                 ' Any failure falls back to the page5 resource: a bad URL, an HTTP error, a
                 ' network error, or a body that is not a decodable image.
-                Dim img As Bitmap = My.Resources.page5
-                starIcon = img
+                starIcon = My.Resources.page5
             End Try
 
             Form1.SBar.Items.Add(My.Settings.StarNames(i), CType(starIcon, Image))
@@ -86,7 +84,7 @@ Partial Public Class Settings
             ' Shorter names keep their automatic width.
             If tsi.Text.Length > 30 Then
                 tsi.AutoSize = False
-                tsi.Width = "180"
+                tsi.Width = 180
             End If
 
             tsi.TextAlign = ContentAlignment.TopLeft

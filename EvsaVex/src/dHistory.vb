@@ -10,12 +10,12 @@ Public Class dHistory
             Dim items As Integer = 0
             Dim ifitems As Integer = 0
 
-            Dim time As String
+            Dim host As String
 
             If adr.Contains("://") Then
-                time = New Uri(adr).Host
+                host = New Uri(adr).Host
             Else
-                time = New Uri("http://" + adr).Host
+                host = New Uri("http://" + adr).Host
             End If
 
 
@@ -28,7 +28,7 @@ Public Class dHistory
                 Try
 
 
-                    If My.Settings.History.Item(i).Split("/"c)(2) = time Or My.Settings.History.Item(i).Split("/"c)(2) = "www." + time Or "www." + My.Settings.History.Item(i).Split("/"c)(2) = time Or My.Settings.History.Item(i).Split("/"c)(2).Contains("." + time) Then
+                    If My.Settings.History.Item(i).Split("/"c)(2) = host Or My.Settings.History.Item(i).Split("/"c)(2) = "www." + host Or "www." + My.Settings.History.Item(i).Split("/"c)(2) = host Or My.Settings.History.Item(i).Split("/"c)(2).Contains("." + host) Then
                         items = items + 1
                         Dim itm As New ListViewItem
                         Dim s1 As New ListViewItem.ListViewSubItem

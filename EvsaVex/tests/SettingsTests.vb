@@ -328,11 +328,11 @@ Public Class SettingsTests
     Public Sub DeleteAllRemovesTheSavedLogins()
         Ui.Run(Sub()
                    Fresh()
-                   Main().z.AddLogin("http://one.example", "ann", "pw1")
-                   Main().z.AddLogin("http://two.example", "bob", "pw2")
+                   Main().loginManager.AddLogin("http://one.example", "ann", "pw1")
+                   Main().loginManager.AddLogin("http://two.example", "bob", "pw2")
                    Answer("OK")
                    Open(2).Button6.PerformClick()
-                   Assert.Equal(0UI, Main().z.CountLogins("", "", ""))
+                   Assert.Equal(0UI, Main().loginManager.CountLogins("", "", ""))
                End Sub)
     End Sub
 End Class

@@ -35,7 +35,6 @@ namespace Gecko
 					// when the user cancels or closes the dialog.
 					throw new System.Runtime.InteropServices.COMException("Operation aborted", unchecked((int)0x80004004));
 				}
-				PrinterSettings settings = dialog.PrinterSettings;
 				// Only the printer name reaches the browser's print settings; other choices made
 				// in the dialog are not copied.
 				printSettings.SetPrinterNameAttribute(dialog.PrinterSettings.PrinterName);
