@@ -179,7 +179,7 @@ Partial Public Class Form1
     Public Sub Chos(sender As Object, e As TxtBox.ChosenEventArgs)
         ' The credits address opens the credits view through its menu handler instead of
         ' navigating.
-        If e.Value = "about:browselorerCredits" = True Then
+        If e.Value = "about:browselorerCredits" Then
             CreditsToolStripMenuItem_Click(Nothing, Nothing)
         Else
             DirectCast(TabControl1.SelectedTab.Controls.Item(0), GeckoWebBrowser).Navigate(e.Value)
