@@ -57,7 +57,7 @@ Friend Module Web
     End Function
 End Module
 
-''' <summary>The browsing jobs, through Form1's own handlers on the Gecko stand-in.</summary>
+''' <summary>Browsing, through Form1's own handlers on the Gecko stand-in.</summary>
 Public Class BrowsingTests
 
     Private Shared Sub Click(ByVal browser As Gecko.GeckoWebBrowser, ByVal element As Gecko.GeckoHtmlElement, ByVal button As MouseButtons)

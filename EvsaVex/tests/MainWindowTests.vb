@@ -1,12 +1,13 @@
 Imports System.Diagnostics
 
 ''' <summary>
-''' Jobs 2, 4, 9, 10, 11, 12, 15, 21, 23 and 26 of shared/JOBS.md through the program's own menus,
-''' buttons and key handlers. With no window manager under Xvfb no window is active, so the tests
-''' that need it (suggestion list, Ctrl key) focus the main window with xdotool, as a click would.
+''' The start, the address box, detailed history, stars, themes, Webpages ToDo, full screen, Help and
+''' closing, through the program's own menus, buttons and key handlers. With no window manager under
+''' Xvfb no window is active, so the tests that need it (suggestion list, Ctrl key) focus the main
+''' window with xdotool, as a click would.
 ''' </summary>
-Public Class JobsTests
-    ' Job 2: Startup asks for a set password before the browser opens.
+Public Class MainWindowTests
+    ' Startup asks for a set password before the browser opens.
     <Fact>
     Public Sub StartAsksForThePasswordAndOpensOnlyWithTheRightOne()
         Ui.Run(Sub()
@@ -33,7 +34,7 @@ Public Class JobsTests
                End Sub)
     End Sub
 
-    ' Job 4: the address box lists visited pages whose address or title holds the typed text (all of
+    ' The address box lists visited pages whose address or title holds the typed text (all of
     ' them for Down in the empty box), most visited first, then in the order of their first visit;
     ' a click, Enter after Down and Alt+1 each open a listed page; the credits entry opens the credits page.
     <Fact>
@@ -82,7 +83,7 @@ Public Class JobsTests
                End Sub)
     End Sub
 
-    ' Job 9: the page icon opens the detailed history of the current page; an address typed into it
+    ' The page icon opens the detailed history of the current page; an address typed into it
     ' counts the visits to its site (with or without "www.") and to the exact page.
     <Fact>
     Public Sub DetailedHistoryCountsVisitsToTheSiteAndToTheExactPage()
@@ -109,7 +110,7 @@ Public Class JobsTests
                End Sub)
     End Sub
 
-    ' Jobs 10 and 11: Star This Page and Set This Page As Home Page go through STARorHOME, filled
+    ' Star This Page and Set This Page As Home Page go through STARorHOME, filled
     ' from the current tab.
     <Fact>
     Public Sub StarThisPageAndSetAsHomePageFromTheMainWindow()
@@ -144,7 +145,7 @@ Public Class JobsTests
                End Sub)
     End Sub
 
-    ' Job 10: History's Star Selected History Item stars the selected row, not the current page.
+    ' History's Star Selected History Item stars the selected row, not the current page.
     <Fact>
     Public Sub StarSelectedHistoryItemStarsThatRow()
         Ui.Run(Sub()
@@ -167,7 +168,7 @@ Public Class JobsTests
                End Sub)
     End Sub
 
-    ' Job 10: saved stars fill the Starred menu and the star bar at start; a click opens the star in
+    ' Saved stars fill the Starred menu and the star bar at start; a click opens the star in
     ' the current tab, Ctrl+click and a middle click in a new tab.
     <Fact>
     Public Sub StarsFromTheStarredMenuAndTheStarBarOpenTheirPages()
@@ -204,7 +205,7 @@ Public Class JobsTests
                End Sub)
     End Sub
 
-    ' Job 10: the site's icon shows for each of its stars, wherever the star bar is built, and for
+    ' The site's icon shows for each of its stars, wherever the star bar is built, and for
     ' each of its pages, however many requests go to the one server.
     <Fact>
     Public Sub EveryStarAndPageOfOneSiteShowsItsIcon()
@@ -262,7 +263,7 @@ Public Class JobsTests
                End Sub)
     End Sub
 
-    ' Job 12: each theme button of Settings restyles the main window, the next start styles it the
+    ' Each theme button of Settings restyles the main window, the next start styles it the
     ' same way, and About names a theme of its own for each.
     <Fact>
     Public Sub EachThemeButtonRestylesTheMainWindowNowAndAtTheNextStart()
@@ -290,7 +291,7 @@ Public Class JobsTests
                End Sub)
     End Sub
 
-    ' Job 12: Theme10Img's Set Theme copies the three images into its THEME10 folder, writes
+    ' Theme10Img's Set Theme copies the three images into its THEME10 folder, writes
     ' theme10.brtf and styles the main window with them, now and at the next start.
     <Fact>
     Public Sub CustomThemeCopiesItsImagesAndStylesTheMainWindow()
@@ -330,7 +331,7 @@ Public Class JobsTests
                End Sub)
     End Sub
 
-    ' Job 15: Webpages ToDo sets and loads the reminder; at start it shows, No keeps it, Yes clears it.
+    ' Webpages ToDo sets and loads the reminder; at start it shows, No keeps it, Yes clears it.
     <Fact>
     Public Sub WebpagesToDoKeepsTheReminderUntilYesAtStart()
         Ui.Run(Sub()
@@ -359,7 +360,7 @@ Public Class JobsTests
                End Sub)
     End Sub
 
-    ' Job 21: full screen from the Tools menu, the toolbar at the top edge, back with
+    ' Full screen from the Tools menu, the toolbar at the top edge, back with
     ' ToolStripLabel3; Alt in the window or the page toggles the menu bar unless it is always shown.
     <Fact>
     Public Sub FullScreenAndTheMenuBarOnAlt()
@@ -396,7 +397,7 @@ Public Class JobsTests
                End Sub)
     End Sub
 
-    ' Job 23: Help > Credits shows the credits page; Help > About shows the version and the theme.
+    ' Help > Credits shows the credits page; Help > About shows the version and the theme.
     <Fact>
     Public Sub CreditsPageAndAboutWindow()
         Ui.Run(Sub()
@@ -411,7 +412,7 @@ Public Class JobsTests
                End Sub)
     End Sub
 
-    ' Job 26: closing the window with several tabs asks first; No keeps it open.
+    ' Closing the window with several tabs asks first; No keeps it open.
     <Fact>
     Public Sub ClosingWithSeveralTabsAsksFirst()
         Ui.Run(Sub()
@@ -427,12 +428,17 @@ Public Class JobsTests
                End Sub)
     End Sub
 
-    ' Job 26: File > Exit ends the program. Exit ends the whole process, so it runs in a program of
+    ' File > Exit ends the program. Exit ends the whole process, so it runs in a program of
     ' its own on the same display, with settings of its own and no network.
     <Fact>
     Public Sub FileExitEndsTheProgram()
         Dim file As Rectangle
-        Ui.Run(Sub() file = Fresh().FileToolStripMenuItem1.Bounds)
+        ' This program's own window is counted once its title is set, so it is never taken for the new one.
+        Ui.Run(Sub()
+                   file = Fresh().FileToolStripMenuItem1.Bounds
+                   Assert.True(WaitFor(Function() Main().Text.EndsWith(" - EvsaVex")))
+                   Pump(300)
+               End Sub)
         Dim before = Windows()
         Dim start As New ProcessStartInfo("mono", """" & New Uri(GetType(EvsaVex.Form1).Assembly.CodeBase).LocalPath & """") With {.UseShellExecute = False}
         start.EnvironmentVariables("XDG_DATA_HOME") = Path.Combine(Path.GetTempPath(), "evsavex-" & Guid.NewGuid().ToString("N"))

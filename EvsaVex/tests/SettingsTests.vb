@@ -1,5 +1,5 @@
 ''' <summary>
-''' The jobs of the Settings and History windows: each change is made by clicking the window's
+''' The Settings and History windows: each change is made by clicking the window's
 ''' buttons and is seen in My.Settings and in the main window, the next page load or the next start.
 ''' </summary>
 Public Class SettingsTests
@@ -20,7 +20,6 @@ Public Class SettingsTests
         Return Browser()
     End Function
 
-    ' Job 2
     <Fact>
     Public Sub LockAsksForThePasswordAtTheNextStartAndDeletePasswordEndsIt()
         Ui.Run(Sub()
@@ -76,7 +75,6 @@ Public Class SettingsTests
                End Sub)
     End Sub
 
-    ' Job 8
     <Fact>
     Public Sub HistoryOpensTheSelectedPageAndSettingsClearsItAfterAsking()
         Ui.Run(Sub()
@@ -103,7 +101,6 @@ Public Class SettingsTests
                End Sub)
     End Sub
 
-    ' Job 10
     <Fact>
     Public Sub AStarOpensFromSettingsAndAnEditRenamesItEverywhere()
         Ui.Run(Sub()
@@ -151,7 +148,6 @@ Public Class SettingsTests
                End Sub)
     End Sub
 
-    ' Job 11
     <Fact>
     Public Sub HomePageChosenInSettingsIsWhereHomeGoes()
         Ui.Run(Sub()
@@ -175,7 +171,6 @@ Public Class SettingsTests
                End Sub)
     End Sub
 
-    ' Job 12
     <Fact>
     Public Sub WoodThemeStylesTheBarsNowAndAtTheNextStartAndMoreOpensTheCustomTheme()
         Ui.Run(Sub()
@@ -198,7 +193,6 @@ Public Class SettingsTests
                End Sub)
     End Sub
 
-    ' Job 13
     <Fact>
     Public Sub ABlockedSiteOrTitleWordShowsTheBlockPage()
         Ui.Run(Sub()
@@ -269,7 +263,6 @@ Public Class SettingsTests
                End Sub)
     End Sub
 
-    ' Job 14
     <Fact>
     Public Sub MenuBarStarBarAndToDoItemFollowTheirToggles()
         Ui.Run(Sub()
@@ -323,7 +316,6 @@ Public Class SettingsTests
                End Sub)
     End Sub
 
-    ' Job 25
     <Fact>
     Public Sub DeleteAllRemovesTheSavedLogins()
         Ui.Run(Sub()
