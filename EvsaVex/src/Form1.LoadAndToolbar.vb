@@ -376,6 +376,8 @@ Partial Public Class Form1
             ' The name must be built before RemoveAt, while Count still includes the tab being
             ' closed. Find(...)(0) throws if no such control exists.
             Controls.Remove(Controls.Find("cloz" & (TabControl1.TabPages.Count - 1).ToString, True)(0))
+            ' The focus leaves the page first: Mono's TabControl fails when the page that holds it is removed.
+            TabControl1.Focus()
             TabControl1.TabPages.RemoveAt(TabControl1.SelectedIndex)
             TabControl1.SelectTab(TabControl1.TabPages.Count - 1)
 
@@ -501,6 +503,7 @@ Partial Public Class Form1
 
             ' This mirrors the toolbar close, including the order of Find before RemoveAt.
             Controls.Remove(Controls.Find("cloz" & (TabControl1.TabPages.Count - 1).ToString, True)(0))
+            TabControl1.Focus()
             TabControl1.TabPages.RemoveAt(TabControl1.SelectedIndex)
             TabControl1.SelectTab(TabControl1.TabPages.Count - 1)
 

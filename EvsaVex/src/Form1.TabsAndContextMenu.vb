@@ -528,6 +528,8 @@ Partial Public Class Form1
                         ' SBar_VisibleChanged depends on that: Find(...)(0) throws if any of those
                         ' names is missing.
                         Me.Controls.Remove(Me.Controls.Find("cloz" + (Me.TabControl1.TabCount - 1).ToString, True)(0))
+                        ' The focus leaves the page first, as in the toolbar close.
+                        TabControl1.Focus()
                         TabControl1.TabPages.RemoveAt(x)
 
                         ' After a close, the tab to the left is selected. If the first tab was

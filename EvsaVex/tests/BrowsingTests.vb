@@ -180,14 +180,22 @@ Public Class BrowsingTests
                End Sub)
     End Sub
 
+    ' The toolbar, the menu and the tab's close box each close a tab whose page holds the focus,
+    ' as it does after Enter in the address box, and the program goes on with the first tab.
     <Fact>
-    Public Sub TheCloseBoxOnATabClosesIt()
+    Public Sub EachCloseClosesTheTabThatHoldsTheFocus()
         Ui.Run(Sub()
                    Dim main = Fresh()
-                   main.ToolStripButton22.PerformClick()
-                   Dim box = CType(main.Controls.Find("cloz1", True)(0), PictureBox)
-                   main.imgClick(box, EventArgs.Empty)
-                   Assert.Equal(1, main.TabControl1.TabCount)
+                   For Each close As Action In {Sub() main.ToolStripButton23.PerformClick(), Sub() main.CloseToolStripMenuItem1.PerformClick(),
+                                                Sub() main.imgClick(main.Controls.Find("cloz1", True)(0), EventArgs.Empty)}
+                       main.ToolStripButton22.PerformClick()
+                       AddressBox.Text = Page("Second")
+                       main.ToolStripComboBox1_KeyDown(AddressBox, New KeyEventArgs(Keys.Enter))
+                       close()
+                       Pump()
+                       Assert.Equal(1, main.TabControl1.TabCount)
+                       Assert.Equal("Home", Browser().DocumentTitle)
+                   Next
                End Sub)
     End Sub
 
