@@ -340,8 +340,7 @@ Partial Public Class Form1
         TabControl1.TabPages(TabControl1.TabCount - 1).Controls.Add(WebBrowser1)
 
         AddHandler WebBrowser1.ProgressChanged, AddressOf Loading
-        ' Unlike the first tab, this tab hooks DocumentCompleted instead of Load and has no
-        ' DomMouseDown handler.
+        ' Unlike the first tab, this tab hooks DocumentCompleted instead of Load.
         AddHandler WebBrowser1.DocumentCompleted, AddressOf Done
 
         AddHandler WebBrowser1.NewWindowExtended, AddressOf NWx
@@ -352,6 +351,7 @@ Partial Public Class Form1
         AddHandler WebBrowser1.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
         AddHandler WebBrowser1.Enter, AddressOf MenuStrip1_Leave
         AddHandler WebBrowser1.DomClick, AddressOf WebBrowser1_DomClick
+        AddHandler WebBrowser1.DomMouseDown, AddressOf WebBrowser1_DomMouseDown
         AddHandler WebBrowser1.DOMContentLoaded, AddressOf hist
 
         int += 1
@@ -481,6 +481,7 @@ Partial Public Class Form1
         AddHandler WebBrowser1.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
         AddHandler WebBrowser1.Enter, AddressOf MenuStrip1_Leave
         AddHandler WebBrowser1.DomClick, AddressOf WebBrowser1_DomClick
+        AddHandler WebBrowser1.DomMouseDown, AddressOf WebBrowser1_DomMouseDown
         AddHandler WebBrowser1.DOMContentLoaded, AddressOf hist
 
         int += 1

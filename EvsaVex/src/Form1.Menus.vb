@@ -141,6 +141,7 @@ Partial Public Class Form1
             AddHandler wb.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
             AddHandler wb.Enter, AddressOf MenuStrip1_Leave
             AddHandler wb.DomClick, AddressOf WebBrowser1_DomClick
+            AddHandler wb.DomMouseDown, AddressOf WebBrowser1_DomMouseDown
             AddHandler wb.DOMContentLoaded, AddressOf hist
             ' This counts only tabs opened through this path.
             [int] += 1

@@ -39,6 +39,7 @@ Partial Public Class Form1
         AddHandler newTab.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
         AddHandler newTab.Enter, AddressOf MenuStrip1_Leave
         AddHandler newTab.DomClick, AddressOf WebBrowser1_DomClick
+        AddHandler newTab.DomMouseDown, AddressOf WebBrowser1_DomMouseDown
         AddHandler newTab.DOMContentLoaded, AddressOf hist
 
         int += 1

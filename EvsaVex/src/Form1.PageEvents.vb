@@ -167,6 +167,7 @@ Partial Public Class Form1
         AddHandler newTab.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
         AddHandler newTab.Enter, AddressOf MenuStrip1_Leave
         AddHandler newTab.DomClick, AddressOf WebBrowser1_DomClick
+        AddHandler newTab.DomMouseDown, AddressOf WebBrowser1_DomMouseDown
         AddHandler newTab.DOMContentLoaded, AddressOf hist
         ' [int] is raised once for each tab opened.
         [int] += 1
@@ -347,6 +348,7 @@ Partial Public Class Form1
             AddHandler newTab.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
             AddHandler newTab.Enter, AddressOf MenuStrip1_Leave
             AddHandler newTab.DomClick, AddressOf WebBrowser1_DomClick
+            AddHandler newTab.DomMouseDown, AddressOf WebBrowser1_DomMouseDown
             AddHandler newTab.DOMContentLoaded, AddressOf hist
             [int] += 1
             AddCB()
@@ -438,6 +440,7 @@ Partial Public Class Form1
             AddHandler newTab.DomKeyDown, AddressOf WebBrowser1_DomKeyDown
             AddHandler newTab.Enter, AddressOf MenuStrip1_Leave
             AddHandler newTab.DomClick, AddressOf WebBrowser1_DomClick
+            AddHandler newTab.DomMouseDown, AddressOf WebBrowser1_DomMouseDown
             AddHandler newTab.DOMContentLoaded, AddressOf hist
             [int] += 1
             AddCB()

@@ -144,6 +144,7 @@ Partial Public Class Form1
         ' Focus entering the page hides the menu bar unless MenubarVis keeps it shown.
         AddHandler WebBrowser3.Enter, AddressOf Me.MenuStrip1_Leave
         AddHandler WebBrowser3.DomClick, AddressOf Me.WebBrowser1_DomClick
+        AddHandler WebBrowser3.DomMouseDown, AddressOf Me.WebBrowser1_DomMouseDown
         AddHandler WebBrowser3.DOMContentLoaded, AddressOf Me.hist 'Adds to history
 
 
@@ -216,6 +217,7 @@ Partial Public Class Form1
             AddHandler WebBrowser3.DomKeyDown, AddressOf Me.WebBrowser1_DomKeyDown 'Shows Menu Bar On Alt
             AddHandler WebBrowser3.Enter, AddressOf Me.MenuStrip1_Leave
             AddHandler WebBrowser3.DomClick, AddressOf Me.WebBrowser1_DomClick
+            AddHandler WebBrowser3.DomMouseDown, AddressOf Me.WebBrowser1_DomMouseDown
             AddHandler WebBrowser3.DOMContentLoaded, AddressOf Me.hist 'Adds to history
 
 
@@ -587,6 +589,7 @@ Partial Public Class Form1
             AddHandler WebBrowser3.DomKeyDown, AddressOf Me.WebBrowser1_DomKeyDown 'Shows Menu Bar On Alt
             AddHandler WebBrowser3.Enter, AddressOf Me.MenuStrip1_Leave
             AddHandler WebBrowser3.DomClick, AddressOf Me.WebBrowser1_DomClick
+            AddHandler WebBrowser3.DomMouseDown, AddressOf Me.WebBrowser1_DomMouseDown
             AddHandler WebBrowser3.DOMContentLoaded, AddressOf Me.hist 'Adds to history
 
 

@@ -227,6 +227,15 @@ Public Class BrowsingTests
                    ' A link from the site's root opens that page, not one below the current folder.
                    Click(home, home.Document.GetElementsByTagName("a")(1), MouseButtons.Middle)
                    Assert.Equal("Target", CType(main.TabControl1.TabPages(4).Controls(0), Gecko.GeckoWebBrowser).DocumentTitle)
+
+                   ' A tab opened after the first goes by its own button, not by the first tab's last one.
+                   main.ToolStripButton22.PerformClick()
+                   Dim later = Browser()
+                   later.Navigate(home.Url.AbsoluteUri)
+                   Click(home, home.Document.GetElementsByTagName("a")(0), MouseButtons.Left)
+                   Click(later, later.Document.GetElementsByTagName("a")(0), MouseButtons.Middle)
+                   Assert.Equal(7, main.TabControl1.TabCount)
+                   Assert.Equal("Target", CType(main.TabControl1.TabPages(6).Controls(0), Gecko.GeckoWebBrowser).DocumentTitle)
                End Sub)
     End Sub
 
